@@ -123,6 +123,14 @@ Friend Class DashboardForm
 
     End Sub
 
+    Private Sub fmDASHBOARD_Closed(sender As Object, e As FormClosedEventArgs)
+
+        RemoveHandler AppState.Database.PropertyChanged, AddressOf TasksPropertyChanged
+
+        Me.Dispose(True)
+
+    End Sub
+
     Private Sub InvokeDASHBOARD()
 
         ' Must run before CalculateDATA, which sums these resources' TotalCost.
@@ -146,7 +154,7 @@ Friend Class DashboardForm
 
         Dim str As New StringBuilder
 
-        ReportWriter.AppendReportHeader(str)
+        ReportWriter.AppendReportHeader(str, "DASHBOARD")
 
         Dim ly As Image = AppState.Config.Logo
 

@@ -31,6 +31,11 @@ Friend Class GanttForm
     Private Sub GanttForm_PropertyChanged(sender As Object, e As EventArgs)
         Call Reload()
     End Sub
+
+    Private Sub GanttForm_FormClosed(sender As Object, e As FormClosedEventArgs)
+        RemoveHandler AppState.Database.PropertyChanged, AddressOf GanttForm_PropertyChanged
+        Me.Dispose(True)
+    End Sub
 #End Region
 
 #Region "FUNCTIONS"
@@ -385,7 +390,7 @@ Friend Class GanttForm
     Private Sub btPRINT_Click(sender As Object, e As EventArgs) Handles PrintButton.Click
         Dim clsGRAPH_EXPORT As New DetailForm()
 
-        clsGRAPH_EXPORT.wb.DocumentText = ToHTML()
+        clsGRAPH_EXPORT.WebBrowser.DocumentText = ToHTML()
         clsGRAPH_EXPORT.Show()
 
     End Sub

@@ -98,7 +98,7 @@ Friend NotInheritable Class ReportWriter
                         img = DirectCast(dc.Value, System.Drawing.Image)
                         ' This branch has no Try, so an image cell must hold an Image. The image
                         ' is encoded as PNG and written inline at its own pixel size.
-                        imgSrc = GanttHelpers.ImageToBase64(img, System.Drawing.Imaging.ImageFormat.Png)
+                        imgSrc = "data:image/png;base64," & GanttHelpers.ImageToBase64(img, System.Drawing.Imaging.ImageFormat.Png)
                         imgW = img.Width
                         imgH = img.Height
 
@@ -139,7 +139,7 @@ Friend NotInheritable Class ReportWriter
         Dim imgW As Integer = 0
         Dim imgH As Integer = 0
 
-        imgSrc = GanttHelpers.ImageToBase64(imgFile, System.Drawing.Imaging.ImageFormat.Png)
+        imgSrc = "data:image/png;base64," & GanttHelpers.ImageToBase64(imgFile, System.Drawing.Imaging.ImageFormat.Png)
         imgW = imgFile.Width
         imgH = imgFile.Height
 

@@ -29,6 +29,10 @@ Friend NotInheritable Class ResourceChartForm
     Private Sub SYS_DoEVENTS(ByVal sender As Object, ByVal e As System.EventArgs)
         OPEN_GRAPH()
     End Sub
+    Private Sub ResourceChartForm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+        RemoveHandler AppState.Database.PropertyChanged, AddressOf SYS_DoEVENTS
+        Me.Dispose(True)
+    End Sub
     ' OPEN ===================================================================================================================
     Private Sub OPEN_GRAPH()
         ' Both series are filled from this one list, so point i in each series is the same

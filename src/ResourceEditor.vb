@@ -144,7 +144,7 @@ Public Class ResourceEditor
     Private Sub UN_LOADER(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Every way of closing ends here, including CloseButton, so the database is written even
         ' when nothing changed.
-        AppState.Database.Update()
+        AppState.Database.Update("SAVE RESOURCE")
         Me.Dispose(True)
     End Sub
 

@@ -115,6 +115,11 @@ Friend Class TaskListForm
         SetWindowSide()
     End Sub
 
+    Private Sub TaskListForm_FormClosed(sender As System.Object, e As System.Windows.Forms.FormClosedEventArgs)
+        RemoveHandler AppState.Database.PropertyChanged, AddressOf GANTTInstance_PropertyChanged
+        Me.Dispose(True)
+    End Sub
+
 #End Region
 
 #Region "Liste des tasks"
@@ -340,7 +345,7 @@ Friend Class TaskListForm
         Dim frmPRINTING As New DetailForm
 
         'define the html body in Instance of the print window
-        frmPRINTING.qm.DocumentText = GenerateHTMLString()
+        frmPRINTING.WebBrowser.DocumentText = GenerateHTMLString()
 
 
         frmPRINTING.Show()

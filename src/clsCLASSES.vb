@@ -355,6 +355,15 @@ Public NotInheritable Class clsCLASSES
             Me.Picture = Resources2.GetBitmap1()
             Me.Note = String.Empty
         End Sub
+        Public Sub New(ByVal NM As String)
+            Me.New()
+            Me.Name = NM
+        End Sub
+        Public Sub New(ByVal NM As String, ByVal RC As Color, ByVal UC As Decimal)
+            Me.New(NM)
+            Me.ResourceColor = RC
+            Me.UnitCost = UC
+        End Sub
 #End Region
 
 #Region " Property "
