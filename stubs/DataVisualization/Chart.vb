@@ -18,12 +18,14 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Private tipText As String = String.Empty
         Private placing As Annotation
         Private dragging As Boolean
+        Private layoutStale As Boolean = True
 
         Public Event GetToolTipText As EventHandler(Of ToolTipEventArgs)
         Public Event AnnotationPlaced As EventHandler
 
         Public Sub New()
             Annotations = New AnnotationCollection(Me)
+            SetStyle(ControlStyles.SupportsTransparentBackColor, True)
             DoubleBuffered = True
             BackColor = Color.White
         End Sub
@@ -50,6 +52,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Public Sub SaveImage(ByVal imageStream As IO.Stream, ByVal format As Imaging.ImageFormat)
             Using image As New Bitmap(Math.Max(1, Width), Math.Max(1, Height))
                 Using g As Graphics = Graphics.FromImage(image)
+                    g.Clear(Color.White)
                     DrawChart(g)
                 End Using
                 image.Save(imageStream, format)
@@ -58,12 +61,14 @@ Namespace System.Windows.Forms.DataVisualization.Charting
 
         ''' <summary>The point drawn under (x, y), the last drawn winning; otherwise nothing.</summary>
         Public Function HitTest(ByVal x As Integer, ByVal y As Integer) As HitTestResult
-            ' The layout is worked out afresh, so the answer follows the data as it is now.
-            Using scratch As New Bitmap(Math.Max(1, Width), Math.Max(1, Height))
-                Using g As Graphics = Graphics.FromImage(scratch)
-                    DrawChart(g)
+            ' A chart invalidated since its last drawing is laid out afresh first.
+            If layoutStale Then
+                Using scratch As New Bitmap(Math.Max(1, Width), Math.Max(1, Height))
+                    Using g As Graphics = Graphics.FromImage(scratch)
+                        DrawChart(g)
+                    End Using
                 End Using
-            End Using
+            End If
             For i As Integer = drawnPoints.Count - 1 To 0 Step -1
                 If drawnPoints(i).Key.Contains(x, y) Then Return drawnPoints(i).Value
             Next
@@ -81,6 +86,11 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                 dragging = False
                 Invalidate()
             End If
+        End Sub
+
+        Protected Overrides Sub OnInvalidated(ByVal e As InvalidateEventArgs)
+            layoutStale = True
+            MyBase.OnInvalidated(e)
         End Sub
 
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
@@ -134,8 +144,10 @@ Namespace System.Windows.Forms.DataVisualization.Charting
 
         Private Sub DrawChart(ByVal g As Graphics)
             drawnPoints.Clear()
+            layoutStale = False
             If AntiAliasing <> AntiAliasingStyles.None Then g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
-            g.Clear(BackColor)
+            ' A transparent chart leaves its background to the parent's painting.
+            If BackColor.A = 255 Then g.Clear(BackColor)
             Dim count As Integer = ChartAreas.Count
             For i As Integer = 0 To count - 1
                 ' The areas share the height, one below the other.

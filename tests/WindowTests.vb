@@ -1,0 +1,64 @@
+Public Class WindowTests
+    Implements IDisposable
+
+    Public Sub New()
+        OpenMainWindow()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CloseAll()
+    End Sub
+
+    <Fact>
+    Public Sub The_note_is_edited_in_rich_text_and_kept_in_the_project_on_close()
+        ClickMenu("Windows", "Notes")
+        Dim notes As NotesForm = FindForm(Of NotesForm)()
+        notes.rtbNOTES.Text = "Call the client"
+        notes.btCLOSE.PerformClick()
+        Assert.StartsWith("{\rtf", AppState.Database.Note)
+        Assert.Contains("Call the client", AppState.Database.Note)
+
+        ClickMenu("Windows", "Notes")
+        Assert.Equal("Call the client", FindForm(Of NotesForm)().rtbNOTES.Text.TrimEnd())
+    End Sub
+
+    <Fact>
+    Public Sub The_logo_is_written_to_the_settings_file_and_read_at_start()
+        ClickMenu("Windows", "Logo")
+        Dim logoWindow As LogoSettingsForm = FindForm(Of LogoSettingsForm)()
+        Assert.Null(logoWindow.LogoPictureBox.Image)
+        logoWindow.LogoPictureBox.Image = New Bitmap(40, 20)
+        logoWindow.OkButton.PerformClick()
+        Assert.True(IO.File.Exists(AppState.LogPath & GANTT3.NORREMEX.My.Resources.r_055))
+
+        AppState.Config = New clsCONFIG()
+        Dim restarted As New Notifier()
+        restarted.Show()
+        Assert.Equal(New Size(40, 20), AppState.Config.Logo.Size)
+        restarted.Close()
+    End Sub
+
+    <Fact>
+    Public Sub About_shows_the_version_and_the_licence_text()
+        ClickMenu("Windows", "About")
+        Dim about As AboutForm2 = FindForm(Of AboutForm2)()
+        Assert.Same(AppState.Alerts, about.MdiParent)
+        Assert.Equal("v. ", about.VersionLabel.Text)
+        Assert.Equal(String.Empty, about.EulaTextBox.Text.Trim())
+    End Sub
+
+    <Fact>
+    Public Sub Every_other_window_opens_once_from_the_main_window()
+        For Each caption As String In {"Tool window", "Database", "View 09", "View 12", "Report"}
+            ClickMenu("Windows", caption)
+            ClickMenu("Windows", caption)
+        Next
+        Assert.Single(Application.OpenForms.OfType(Of ToolWindowForm)())
+        Assert.Single(Application.OpenForms.OfType(Of DatabaseForm)())
+        Assert.Single(Application.OpenForms.OfType(Of ViewForm09)())
+        Assert.Single(Application.OpenForms.OfType(Of ViewForm12)())
+        Assert.Single(Application.OpenForms.OfType(Of DetailForm)())
+        Assert.Equal(5, AppState.Alerts.MdiChildren.Length)
+    End Sub
+
+End Class
