@@ -94,7 +94,7 @@ Friend NotInheritable Class Notifier
     ''' <summary>
     ''' The open windows listen to the project object that is replaced here, so they close first.
     ''' </summary>
-    Friend Sub OpenFile(ByVal fileName As String)
+    Private Sub OpenFile(ByVal fileName As String)
         For Each child As Form In Me.MdiChildren
             child.Close()
         Next
@@ -104,7 +104,7 @@ Friend NotInheritable Class Notifier
         End If
     End Sub
 
-    Friend Sub SaveFile(ByVal fileName As String)
+    Private Sub SaveFile(ByVal fileName As String)
         If GanttHelpers.SaveDatabase(fileName, AppState.Database) Then
             GanttHelpers.SaveRecentFileList(fileName)
             FillRecentMenu()

@@ -1,10 +1,8 @@
 Public Class ProjectFileTests
     Implements IDisposable
 
-    Private ReadOnly main As Notifier
-
     Public Sub New()
-        main = OpenMainWindow()
+        OpenMainWindow()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -21,7 +19,7 @@ Public Class ProjectFileTests
         AppState.Database.Note = "Grüße <&>"
         AppState.Database.Tasks(0).TaskColor = Color.FromArgb(18, 52, 86)
         Dim file As String = ProjectFile("plan.xml")
-        main.SaveFile(file)
+        ChooseFile(file, "Save", Sub() ClickMenu("File", "Save..."))
         ClickMenu("Windows", "Gantt chart")
 
         ClickMenu("File", "New")
@@ -36,6 +34,10 @@ Public Class ProjectFileTests
         Assert.Equal(Color.FromArgb(18, 52, 86).ToArgb(), AppState.Database.Tasks(0).TaskColor.ToArgb())
         Assert.Equal(132.65D, AppState.Database.Resources(1).UnitCost)
         Assert.Equal({file}, AppState.PendingItems.ToArray())
+
+        ClickMenu("File", "New")
+        ChooseFile(file, "Open", Sub() ClickMenu("File", "Open..."))
+        Assert.Equal(9, AppState.Database.Tasks.Count)
     End Sub
 
     <Fact>

@@ -79,6 +79,24 @@ Friend Module TestHelpers
         Return shown
     End Function
 
+    ''' <summary>
+    ''' Runs the action and, in the file dialog that it shows, enters the file and presses the button.
+    ''' </summary>
+    Public Sub ChooseFile(ByVal fileName As String, ByVal button As String, ByVal action As Action)
+        Using poll As New Timer With {.Interval = 100}
+            AddHandler poll.Tick,
+                Sub()
+                    Dim dialog As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "DialogForm")
+                    If dialog Is Nothing Then Return
+                    poll.Stop()
+                    dialog.Controls.OfType(Of ComboBox)().ElementAt(1).Text = fileName
+                    dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = button).PerformClick()
+                End Sub
+            poll.Start()
+            action()
+        End Using
+    End Sub
+
     ''' <summary>A point of the chart where HitTest answers with the point of that index.</summary>
     Public Function PointOnChart(ByVal chart As DataVisualization.Charting.Chart, ByVal index As Integer) As Point
         For y As Integer = 0 To chart.Height - 1 Step 2

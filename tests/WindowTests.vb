@@ -23,18 +23,23 @@ Public Class WindowTests
     End Sub
 
     <Fact>
-    Public Sub The_logo_is_written_to_the_settings_file_and_read_at_start()
+    Public Sub A_chosen_logo_is_scaled_written_to_the_settings_file_and_read_at_start()
+        Dim picture As String = IO.Path.Combine(AppState.LogPath, "wide.png")
+        Using wide As New Bitmap(600, 300)
+            wide.Save(picture, Imaging.ImageFormat.Png)
+        End Using
         ClickMenu("Windows", "Logo")
         Dim logoWindow As LogoSettingsForm = FindForm(Of LogoSettingsForm)()
         Assert.Null(logoWindow.LogoPictureBox.Image)
-        logoWindow.LogoPictureBox.Image = New Bitmap(40, 20)
+        ChooseFile(picture, "Open", Sub() Raise(logoWindow.LogoPictureBox, "OnClick", EventArgs.Empty))
+        Assert.Equal(New Size(150, 75), logoWindow.LogoPictureBox.Image.Size)
         logoWindow.OkButton.PerformClick()
         Assert.True(IO.File.Exists(AppState.LogPath & GANTT3.NORREMEX.My.Resources.r_055))
 
         AppState.Config = New clsCONFIG()
         Dim restarted As New Notifier()
         restarted.Show()
-        Assert.Equal(New Size(40, 20), AppState.Config.Logo.Size)
+        Assert.Equal(New Size(150, 75), AppState.Config.Logo.Size)
         restarted.Close()
     End Sub
 
