@@ -59,23 +59,33 @@ Friend Module TestHelpers
     End Function
 
     ''' <summary>
+    ''' Runs the action and answers the modal window of that type that it shows.
+    ''' </summary>
+    Private Sub AnswerDialog(ByVal typeName As String, ByVal answer As Action(Of Form), ByVal action As Action)
+        Using poll As New Timer With {.Interval = 50}
+            AddHandler poll.Tick,
+                Sub()
+                    Dim dialog As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = typeName)
+                    If dialog Is Nothing Then Return
+                    poll.Stop()
+                    answer(dialog)
+                End Sub
+            poll.Start()
+            action()
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Runs the action and presses the button of that caption on the message box that it shows.
     ''' Returns whether a message box was shown.
     ''' </summary>
     Public Function AnswerMessageBox(ByVal caption As String, ByVal action As Action) As Boolean
         Dim shown As Boolean = False
-        Using poll As New Timer With {.Interval = 50}
-            AddHandler poll.Tick,
-                Sub()
-                    Dim box As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
-                    If box Is Nothing Then Return
-                    poll.Stop()
-                    shown = True
-                    box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = caption).PerformClick()
-                End Sub
-            poll.Start()
-            action()
-        End Using
+        AnswerDialog("MessageBoxForm",
+                     Sub(box)
+                         shown = True
+                         box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = caption).PerformClick()
+                     End Sub, action)
         Return shown
     End Function
 
@@ -83,18 +93,11 @@ Friend Module TestHelpers
     ''' Runs the action and, in the file dialog that it shows, enters the file and presses the button.
     ''' </summary>
     Public Sub ChooseFile(ByVal fileName As String, ByVal button As String, ByVal action As Action)
-        Using poll As New Timer With {.Interval = 100}
-            AddHandler poll.Tick,
-                Sub()
-                    Dim dialog As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "DialogForm")
-                    If dialog Is Nothing Then Return
-                    poll.Stop()
-                    dialog.Controls.OfType(Of ComboBox)().ElementAt(1).Text = fileName
-                    dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = button).PerformClick()
-                End Sub
-            poll.Start()
-            action()
-        End Using
+        AnswerDialog("DialogForm",
+                     Sub(dialog)
+                         dialog.Controls.OfType(Of ComboBox)().ElementAt(1).Text = fileName
+                         dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = button).PerformClick()
+                     End Sub, action)
     End Sub
 
     ''' <summary>A point of the chart where HitTest answers with the point of that index.</summary>
