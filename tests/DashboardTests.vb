@@ -24,6 +24,11 @@ Public Class DashboardTests
         AppState.Database.Tasks(0).Progress = 60
         AppState.Database.Update("TEST")
         Assert.Equal({0.0R, 7.0R, 1.0R}, pie.Points.Select(Function(p) p.YValues(0)).ToArray())
+
+        board.Close()
+        pie.Points.Clear()
+        AppState.Database.Update("TEST")
+        Assert.Empty(pie.Points)
     End Sub
 
 End Class

@@ -90,7 +90,10 @@ Public Class GanttFormTests
         Assert.Equal(GanttHelpers.GetProjectEnd(), gantt.GanttChart.ChartAreas(0).AxisY.Maximum)
 
         gantt.Close()
+        gantt.GanttChart.Series(0).Points.Clear()
         AppState.Database.Update("TEST")
+        ' The closed window no longer listens.
+        Assert.Empty(gantt.GanttChart.Series(0).Points)
         ClickMenu("Windows", "Gantt chart")
         Dim reopened As GanttForm = FindForm(Of GanttForm)()
         Assert.NotSame(gantt, reopened)

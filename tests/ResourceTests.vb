@@ -76,6 +76,11 @@ Public Class ResourceTests
         AppState.Database.Tasks(0).Duration = 6
         AppState.Database.Update("TEST")
         Assert.Equal(18.0R, chart.Series("NAME").Points(0).YValues(0))
+
+        form.Close()
+        chart.Series("NAME").Points.Clear()
+        AppState.Database.Update("TEST")
+        Assert.Empty(chart.Series("NAME").Points)
     End Sub
 
 End Class

@@ -28,6 +28,7 @@ Public Class StartTests
         Assert.True(errorShown)
         Assert.Empty(AppState.Database.Tasks)
         Assert.Equal(Application.StartupPath, AppState.LogPath)
+        Assert.Equal(Globalization.CultureInfo.InvariantCulture.Name, Threading.Thread.CurrentThread.CurrentCulture.Name)
     End Sub
 
 End Class

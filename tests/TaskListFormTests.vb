@@ -63,6 +63,11 @@ Public Class TaskListFormTests
         Assert.Equal(8, list.ListGrid.Rows.Count)
         list.PrintButton.PerformClick()
         Assert.NotNull(FindForm(Of DetailForm)())
+
+        list.Close()
+        list.ListGrid.Rows.Clear()
+        AppState.Database.Update("TEST")
+        Assert.Equal(0, list.ListGrid.Rows.Count)
     End Sub
 
 End Class

@@ -14,6 +14,9 @@ Public Class WindowTests
         ClickMenu("Windows", "Notes")
         Dim notes As NotesForm = FindForm(Of NotesForm)()
         notes.rtbNOTES.Text = "Call the client"
+        notes.rtbNOTES.SelectAll()
+        notes.tsbNOTES_ALIGNCX.PerformClick()
+        Assert.Equal(HorizontalAlignment.Center, notes.rtbNOTES.SelectionAlignment)
         notes.btCLOSE.PerformClick()
         Assert.StartsWith("{\rtf", AppState.Database.Note)
         Assert.Contains("Call the client", AppState.Database.Note)

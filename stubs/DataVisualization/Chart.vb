@@ -208,7 +208,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                     g.DrawRectangle(borderPen, shape.X, shape.Y, shape.Width, shape.Height)
                 End Using
             End If
-            Dim hit As New HitTestResult With {.ChartElementType = ChartElementType.DataPoint, .PointIndex = index, .Series = owner, .Object = point}
+            Dim hit As New HitTestResult With {.ChartElementType = ChartElementType.DataPoint, .PointIndex = index}
             drawnPoints.Add(New KeyValuePair(Of RectangleF, HitTestResult)(shape, hit))
         End Sub
 

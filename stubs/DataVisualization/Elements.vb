@@ -261,8 +261,6 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     Public Class HitTestResult
         Public Property ChartElementType As ChartElementType = ChartElementType.Nothing
         Public Property PointIndex As Integer = -1
-        Public Property Series As Series
-        Public Property [Object] As Object
     End Class
 
     Public Class ToolTipEventArgs
