@@ -50,25 +50,24 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         End Sub
 
         Public Sub SaveImage(ByVal imageStream As IO.Stream, ByVal format As Imaging.ImageFormat)
-            Using image As New Bitmap(Math.Max(1, Width), Math.Max(1, Height))
-                Using g As Graphics = Graphics.FromImage(image)
-                    g.Clear(Color.White)
-                    DrawChart(g)
-                End Using
+            Using image As Bitmap = Render()
                 image.Save(imageStream, format)
             End Using
         End Sub
 
+        Private Function Render() As Bitmap
+            Dim image As New Bitmap(Math.Max(1, Width), Math.Max(1, Height))
+            Using g As Graphics = Graphics.FromImage(image)
+                g.Clear(Color.White)
+                DrawChart(g)
+            End Using
+            Return image
+        End Function
+
         ''' <summary>The point drawn under (x, y), the last drawn winning; otherwise nothing.</summary>
         Public Function HitTest(ByVal x As Integer, ByVal y As Integer) As HitTestResult
             ' A chart invalidated since its last drawing is laid out afresh first.
-            If layoutStale Then
-                Using scratch As New Bitmap(Math.Max(1, Width), Math.Max(1, Height))
-                    Using g As Graphics = Graphics.FromImage(scratch)
-                        DrawChart(g)
-                    End Using
-                End Using
-            End If
+            If layoutStale Then Render().Dispose()
             For i As Integer = drawnPoints.Count - 1 To 0 Step -1
                 If drawnPoints(i).Key.Contains(x, y) Then Return drawnPoints(i).Value
             Next
