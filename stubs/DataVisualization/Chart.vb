@@ -14,7 +14,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
 
         ''' <summary>Where each point was drawn last, in drawing order.</summary>
         Private ReadOnly drawnPoints As New List(Of KeyValuePair(Of RectangleF, HitTestResult))
-        Private ReadOnly pointTip As New ToolTip()
+        Private ReadOnly pointTip As New ToolTip() With {.ShowAlways = True}
         Private tipText As String = String.Empty
         Private placing As Annotation
         Private dragging As Boolean
