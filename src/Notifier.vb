@@ -33,7 +33,9 @@ Friend NotInheritable Class Notifier
         AddWindowItem(windowsMenu, "Report", GLOBAL_DEFS.FORMS.TASKGAP, String.Empty)
         AddWindowItem(windowsMenu, "About", GLOBAL_DEFS.FORMS.PROJECT, String.Empty)
 
-        ' Enter in the search box lists the tasks whose subject holds its text.
+        ' Enter in the search box lists the tasks whose subject holds its text. Mono sizes an empty
+        ' box to no width at all, so it gets a minimum one.
+        SearchBox.TextBox.MinimumSize = New System.Drawing.Size(150, 0)
         AddHandler SearchBox.KeyDown, AddressOf Search
 
         Dim mainMenu As New MenuStrip()
@@ -47,7 +49,18 @@ Friend NotInheritable Class Notifier
     End Sub
 
     Private Sub AddWindowItem(ByVal menu As ToolStripMenuItem, ByVal caption As String, ByVal formName As String, ByVal tag As String)
-        menu.DropDownItems.Add(caption, Nothing, Sub() GanttHelpers.OpenOrActivateForm(formName, True, True, tag))
+        menu.DropDownItems.Add(caption, Nothing, Sub() OpenWindow(formName, tag))
+    End Sub
+
+    ''' <summary>
+    ''' The list window takes its mode from its Tag once, when it loads, so a list open in another
+    ''' mode closes first and opens afresh; the other windows are just brought forward.
+    ''' </summary>
+    Private Sub OpenWindow(ByVal formName As String, ByVal tag As String)
+        For Each child As Form In Me.MdiChildren
+            If child.Name = GLOBAL_DEFS.FORMS.CHART AndAlso formName = GLOBAL_DEFS.FORMS.CHART AndAlso Not tag.Equals(child.Tag) Then child.Close()
+        Next
+        GanttHelpers.OpenOrActivateForm(formName, True, True, tag)
     End Sub
 
     Private Sub Notifier_Load(sender As Object, e As EventArgs) Handles Me.Load
@@ -113,7 +126,7 @@ Friend NotInheritable Class Notifier
 
     Private Sub Search(sender As Object, e As KeyEventArgs)
         If e.KeyCode = Keys.Enter AndAlso SearchBox.Text <> String.Empty Then
-            GanttHelpers.OpenOrActivateForm(GLOBAL_DEFS.FORMS.CHART, True, True, SearchBox.Text)
+            OpenWindow(GLOBAL_DEFS.FORMS.CHART, SearchBox.Text)
         End If
     End Sub
 

@@ -55,6 +55,25 @@ Public Class TaskListFormTests
     End Sub
 
     <Fact>
+    Public Sub The_menu_and_the_search_box_reopen_an_open_list_in_their_own_mode()
+        Dim searchBox As ToolStripTextBox = AppState.Alerts.MainMenuStrip.Items.OfType(Of ToolStripTextBox)().Single()
+        ClickMenu("Windows", "Tasks")
+        Assert.Equal(9, FindForm(Of TaskListForm)().ListGrid.Rows.Count)
+        ClickMenu("Windows", "Resources")
+        Dim list As TaskListForm = FindForm(Of TaskListForm)()
+        Assert.Equal({"Commercial", "Programmer"}, list.ListGrid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(ResourceStrings.axg(576358761)).Value))
+        ClickMenu("Windows", "Resources")
+        Assert.Same(list, FindForm(Of TaskListForm)())
+
+        Assert.True(searchBox.Width > 0)
+        searchBox.Text = "task 1"
+        Raise(searchBox.TextBox, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        list = FindForm(Of TaskListForm)()
+        Assert.Equal("Task 1", list.ListGrid.Rows.Cast(Of DataGridViewRow)().Single().Cells(ResourceStrings.axg(576358445)).Value)
+        Assert.Single(Application.OpenForms.OfType(Of TaskListForm)())
+    End Sub
+
+    <Fact>
     Public Sub The_list_follows_project_changes_and_Print_opens_the_report_window()
         ClickMenu("Windows", "Tasks")
         Dim list As TaskListForm = FindForm(Of TaskListForm)()
