@@ -78,8 +78,8 @@ Friend Class DashboardForm
         Next
 
 
-        ' Double division: a duration of 0 gives Infinity, or NaN when total costs are also 0.
-        dDAILYCOSTS = dTOTALCOSTS / iTOTTASK
+        ' A duration of 0 days shows a daily cost of 0.
+        dDAILYCOSTS = If(iTOTTASK = 0, 0, dTOTALCOSTS / iTOTTASK)
 
     End Sub
 

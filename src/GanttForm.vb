@@ -4,8 +4,8 @@ Friend Class GanttForm
 #Region "GLOBAL VARIABLES"
     Private intCOUNTER As Integer = 0
     ''' <summary>
-    ''' Holds the ID of the last highlighted task, or empty when none is highlighted. Up and Down do
-    ''' nothing while it is empty.
+    ''' Holds the ID of the last highlighted task, or empty when none was or a click missed the
+    ''' tasks. Up and Down do nothing while it is empty.
     ''' </summary>
     Private strCLICKED_ID As String = String.Empty
 #End Region
@@ -252,11 +252,10 @@ Friend Class GanttForm
             DtpPOINT.BackHatchStyle = DataVisualization.Charting.ChartHatchStyle.Percent25
             DtpPOINT.BorderWidth = 2
             ' The hovered task ID becomes the target of Up and Down. Moving over empty chart area
-            ' clears it.
+            ' keeps it, so the pointer can reach the buttons.
             strCLICKED_ID = DtpPOINT.Tag.ToString
         Else
             Me.Cursor = Cursors.Default
-            strCLICKED_ID = String.Empty
         End If
     End Sub
 

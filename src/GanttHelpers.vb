@@ -629,16 +629,14 @@ Friend Module GanttHelpers
     ''' </summary>
     ''' <returns>RITORNA IL TASK TEMPORANEO</returns>
     Public Function FindTaskById(ByVal TASKS As List(Of clsTASK), ByVal TASKID As String) As clsTASK
-        ' When no ID matches, the loop runs to the end and TASK keeps the last item it held. The
-        ' last task in the list comes back instead of Nothing, and Nothing is returned only for an
-        ' empty list.
+        ' When no ID matches, Nothing is returned.
         Dim TASK As clsTASK = Nothing
 
         For Each TASK In TASKS
-            If TASK.ID = TASKID Then Exit For
+            If TASK.ID = TASKID Then Return TASK
         Next
 
-        Return TASK
+        Return Nothing
     End Function
     ''' <summary>
     ''' TASK PER AREA TEMPORANEA
@@ -721,7 +719,9 @@ Friend Module GanttHelpers
         Dim TASK_2 As clsTASK = Nothing
 
         ' The direction is matched against translated text, so the caller must pass the word in
-        ' the current language. Any other value leaves both tasks untouched.
+        ' the current language. Any other value, an ID that is not in the list or a task with no
+        ' neighbour that way leaves the tasks untouched.
+        If FindTaskById(TASKS, TASKID) Is Nothing Then Exit Sub
         Select Case HIERARCHY
             Case LANGUAGES.LANGUAGE_ITEM("UP")
                 TASK_1 = GET_PAST_TASK(TASKS, TASKID)
@@ -736,6 +736,7 @@ Friend Module GanttHelpers
 
         ' Only the Order values are exchanged and the list positions stay as they are. Anything
         ' that displays tasks in sequence must sort by Order to see the move.
+        If TASK_1 Is Nothing OrElse TASK_2 Is Nothing Then Exit Sub
         LET_TASKSWAP(TASK_1, TASK_2)
 
     End Sub

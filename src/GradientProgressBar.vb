@@ -24,6 +24,7 @@ Friend NotInheritable Class GradientProgressBar
         If area.Width > 0 AndAlso area.Height > 0 Then
             br = New LinearGradientBrush(area, ForeColor, BackColor, LinearGradientMode.Vertical)
             e.Graphics.FillRectangle(br, 2, 2, area.Width, area.Height)
+            br.Dispose()
         End If
 
     End Sub

@@ -62,12 +62,12 @@ Friend NotInheritable Class HslColor
             ' magic1 and magic2 sit symmetrically around l.
             magic1 = CInt(2 * l - magic2)
             ' Offsets of 80 are a third of the 240 hue circle.
-            red = CInt((HueToRgb(magic1, magic2, h + 80) * 255 + 120) / 240)
-            green = CInt((HueToRgb(magic1, magic2, h) * 255 + 120) / 240)
-            blue = CInt((HueToRgb(magic1, magic2, h - 80) * 255 + 120) / 240)
+            red = CInt((HueToRgb(magic1, magic2, h + 80) * 255 + 120) \ 240)
+            green = CInt((HueToRgb(magic1, magic2, h) * 255 + 120) \ 240)
+            blue = CInt((HueToRgb(magic1, magic2, h - 80) * 255 + 120) \ 240)
         End If
 
-        Return Color.FromArgb(l, red, green, blue)
+        Return Color.FromArgb(red, green, blue)
     End Function
 
 #End Region

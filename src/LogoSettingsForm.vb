@@ -70,12 +70,11 @@ Class LogoSettingsForm
             .FilterIndex = 2
             If .ShowDialog = Windows.Forms.DialogResult.OK Then
                 ' If everything is ok than set the selected file to the pictureBox..
-                bm = Image.FromFile(.FileName)
-                width = bm.Size.Width()
-                height = bm.Size.Height()
-
                 ' Try to set the image..
                 Try
+                    bm = Image.FromFile(.FileName)
+                    width = bm.Size.Width()
+                    height = bm.Size.Height()
 
                     ' Only images wider or taller than 150 pixels are scaled; smaller ones are
                     ' shown at their own size.
@@ -102,6 +101,10 @@ Class LogoSettingsForm
                         ' The target rectangle is one pixel larger than the bitmap; the extra row
                         ' and column fall outside and are clipped.
                         g.DrawImage(p_img, 0, 0, resized.Width + 1, resized.Height + 1)
+                        g.Dispose()
+                        p_img.Dispose()
+                        ' Releases the chosen file.
+                        bm.Dispose()
                         bm = resized
                     End If
                     ' Only the picture box changes here; the settings take the image when OK is

@@ -77,8 +77,11 @@ Friend Class NotesForm
             Exit Sub
         End If
         '
-        Clipboard.SetDataObject(Image.FromFile(OFD.FileName))
-        rtbNOTES.Paste()
+        ' The clipboard takes a copy, so the image and its file are released after the paste.
+        Using img As Image = Image.FromFile(OFD.FileName)
+            Clipboard.SetDataObject(img, True)
+            rtbNOTES.Paste()
+        End Using
         '
     End Sub
 

@@ -108,14 +108,13 @@ Friend NotInheritable Class ReportWriter
 
                         'Get cell value as string
                         Try
-                            ' A cell whose Value is Nothing throws here and gets the fixed text
-                            ' instead.
-                            str_value = dc.Value.ToString()
+                            ' A cell whose Value is Nothing gives an empty text.
+                            str_value = Convert.ToString(dc.Value)
                         Catch ex As Exception
                             str_value = "cell.ToString() error"
                         End Try
 
-                        a_sb.AppendLine("<td Width=""" & cell_width.ToString() & """ align=""center""><b>" & str_value & "</b></td>")
+                        a_sb.AppendLine("<td Width=""" & cell_width.ToString() & """ align=""center""><b>" & Net.WebUtility.HtmlEncode(str_value) & "</b></td>")
                     End If
 
                     idx = idx + 1

@@ -27,12 +27,13 @@ Public Class ResourceEditor
     End Sub
 
     ''' <summary>
-    ''' This always builds a new object from the fields and replaces RESOUCE.
+    ''' A new resource gets a new object; an edited one keeps its object and ID. An empty or
+    ''' unreadable cost is 0.
     ''' </summary>
     Private Sub CREATE_RESOURCE()
-        RESOUCE = New NORREMEX.clsCLASSES.clsRESOURCE()
+        If MODO <> "UPDATE" Then RESOUCE = New NORREMEX.clsCLASSES.clsRESOURCE()
         RESOUCE.ResourceColor = ColorPanel.BackColor
-        RESOUCE.UnitCost = CDec(CostBox.Text)
+        Decimal.TryParse(CostBox.Text, RESOUCE.UnitCost)
         RESOUCE.Name = ResourceNameTextBox.Text
         RESOUCE.Note = NoteTextBox.Text
     End Sub

@@ -15,7 +15,7 @@ Friend NotInheritable Class StatusImageCell
         Try
             Dim i As Integer = 0
             ' Non-integer text leaves i at 0, so it shows as "current".
-            Integer.TryParse(Me.Value.ToString, i)
+            Integer.TryParse(Convert.ToString(value), i)
 
             Dim texto As String = String.Empty
             Dim colorFondo As Brush = Brushes.Aqua
@@ -36,6 +36,7 @@ Friend NotInheritable Class StatusImageCell
             Dim ancho As Integer = CInt(g.MeasureString(texto, fuente).Width)
             Dim altura As Integer = CInt(g.MeasureString(texto, fuente).Height)
 
+            fuente.Dispose()
             fuente = cellStyle.Font
             g.FillRectangle(Brushes.White, 0, 0, Size.Width - 1, Size.Height - 1)
             g.FillRectangle(colorFondo, 0, 0, Size.Width - 1, Size.Height - 1)

@@ -33,7 +33,6 @@ Friend Class TaskEditForm
             ID = 0
         End Try
         Current_Task.Resource = ResourceCombo.Text
-        EndDatePicker.Value = GanttHelpers.AddWorkDays(StartDatePicker.Value, CInt(DurationBox.Text))
         Current_Task.Order = ID
         If SubjectBox.Text = String.Empty Then
             ' With Order 5 the subject becomes "TASK 5|" followed by the new task's ID.
@@ -47,6 +46,7 @@ Friend Class TaskEditForm
         Catch ex As Exception
             Current_Task.Duration = 1
         End Try
+        EndDatePicker.Value = GanttHelpers.AddWorkDays(StartDatePicker.Value, Current_Task.Duration)
 
         Current_Task.EndDate = EndDatePicker.Value.ToShortDateString
         Try

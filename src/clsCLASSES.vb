@@ -435,7 +435,7 @@ Public NotInheritable Class clsCLASSES
             Builder.Append(Me.Name)
             Builder.Append(""" Cost = """)
             Dim UC As Decimal = Me.UnitCost
-            Builder.Append(UC.ToString("0.00"""))
+            Builder.Append(UC.ToString("0.00") & """/>")
             Return Builder.ToString
         End Function
 #End Region

@@ -55,4 +55,9 @@ Public Class ColorWheelTests
         Assert.Equal(Color.Black.ToArgb(), wheel.GetSelectedColor().ToArgb())
     End Sub
 
+    <Fact>
+    Public Sub FromHsl_gives_an_opaque_colour_up_to_full_saturation()
+        Assert.Equal(Color.FromArgb(255, 0, 0), HslColor.FromHsl(0, 120, 240))
+    End Sub
+
 End Class

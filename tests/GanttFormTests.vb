@@ -52,11 +52,13 @@ Public Class GanttFormTests
     End Sub
 
     <Fact>
-    Public Sub Up_and_Down_move_the_hovered_task()
+    Public Sub Up_and_Down_move_the_last_hovered_task()
         Dim chart As DataVisualization.Charting.Chart = gantt.GanttChart
         Dim moved As String = AppState.Database.Tasks(2).ID
         Dim spot As Point = PointOnChart(chart, 2)
         Raise(chart, "OnMouseMove", Mouse(spot.X, spot.Y))
+        ' On the way to the button the pointer crosses the chart's empty margin.
+        Raise(chart, "OnMouseMove", Mouse(1, 1))
         gantt.DownButton.PerformClick()
         Assert.Equal(moved, AppState.Database.Tasks(3).ID)
         Assert.Equal(moved, CStr(Bars().Points(3).Tag))

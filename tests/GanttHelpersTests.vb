@@ -9,19 +9,20 @@ Public Class GanttHelpersTests
         Dim list As List(Of clsTASK) = Tasks(3)
         GanttHelpers.MoveTask(list, list(2).ID, LANGUAGES.LANGUAGE_ITEM("DOWN"))
         Assert.Equal({0, 1, 2}, list.Select(Function(t) t.Order))
-        ' With nothing above, the task found instead is the last one, so the two change places.
         GanttHelpers.MoveTask(list, list(0).ID, LANGUAGES.LANGUAGE_ITEM("UP"))
-        Assert.Equal({2, 1, 0}, list.Select(Function(t) t.Order))
+        Assert.Equal({0, 1, 2}, list.Select(Function(t) t.Order))
+        ' A task deleted since it was chosen moves nothing.
+        GanttHelpers.MoveTask(list, "NO SUCH ID", LANGUAGES.LANGUAGE_ITEM("DOWN"))
+        Assert.Equal({0, 1, 2}, list.Select(Function(t) t.Order))
         GanttHelpers.MoveTask(list, list(1).ID, "SIDEWAYS")
-        Assert.Equal({2, 1, 0}, list.Select(Function(t) t.Order))
+        Assert.Equal({0, 1, 2}, list.Select(Function(t) t.Order))
     End Sub
 
     <Fact>
-    Public Sub FindTaskById_without_a_match_gives_the_last_task_or_nothing()
+    Public Sub FindTaskById_without_a_match_gives_nothing()
         Dim list As List(Of clsTASK) = Tasks(3)
         Assert.Same(list(1), GanttHelpers.FindTaskById(list, list(1).ID))
-        Assert.Same(list(2), GanttHelpers.FindTaskById(list, "NO SUCH ID"))
-        Assert.Null(GanttHelpers.FindTaskById(New List(Of clsTASK)(), "NO SUCH ID"))
+        Assert.Null(GanttHelpers.FindTaskById(list, "NO SUCH ID"))
     End Sub
 
     <Fact>

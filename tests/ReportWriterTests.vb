@@ -1,20 +1,22 @@
 Public Class ReportWriterTests
 
     <Fact>
-    Public Sub A_grid_report_sizes_visible_columns_by_the_grid_width_and_inlines_images()
+    Public Sub A_grid_report_sizes_visible_columns_by_the_grid_width_escapes_text_and_inlines_images()
         Using grid As New DataGridView With {.Width = 400, .AllowUserToAddRows = False}
             grid.Columns.Add(New DataGridViewTextBoxColumn With {.Name = "Subject", .HeaderText = "Subject", .Width = 150})
             grid.Columns.Add(New DataGridViewTextBoxColumn With {.Name = "Hidden", .Width = 100, .Visible = False})
             grid.Columns.Add(New DataGridViewTextBoxColumn With {.Name = "Empty", .HeaderText = "Empty", .Width = 100})
             grid.Columns.Add(New DataGridViewImageColumn With {.Name = "Picture", .HeaderText = "Picture", .Width = 50})
             grid.Rows.Add("Plan", "secret", Nothing, New Bitmap(3, 2))
+            grid.Rows.Add("<i>R&D</i>", "secret", "x", New Bitmap(1, 1))
             Dim html As New Text.StringBuilder()
             ReportWriter.AppendGridReport(html, grid)
             Dim report As String = html.ToString()
 
             ' 150 of 400 px is 37.5%, rounded to even; 50 of 400 is 12.5%.
             Assert.Contains("<td BgColor=""#eeeecc"" Width=""38"" align=""center""><b>Subject</b></td>", report)
-            Assert.Contains("<td Width=""25"" align=""center""><b>cell.ToString() error</b></td>", report)
+            Assert.Contains("<td Width=""25"" align=""center""><b></b></td>", report)
+            Assert.Contains("<b>&lt;i&gt;R&amp;D&lt;/i&gt;</b>", report)
             Assert.Contains("<td Width=""12""><img src=""data:image/png;base64,", report)
             Assert.Contains("width=""3"" height=""2""", report)
             Assert.DoesNotContain("secret", report)

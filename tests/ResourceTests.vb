@@ -32,17 +32,19 @@ Public Class ResourceTests
     End Sub
 
     <Fact>
-    Public Sub An_empty_cost_becomes_zero_when_the_box_is_left()
+    Public Sub An_empty_cost_becomes_zero_when_the_box_is_left_or_on_OK()
         Dim editor As ResourceEditor = NewResourceEditor()
         editor.ResourceNameTextBox.Text = "Free"
         Raise(editor.CostBox, "OnLeave", EventArgs.Empty)
         Assert.Equal("0", editor.CostBox.Text)
         editor.OkButton.PerformClick()
         Assert.Equal(0D, AppState.Database.Resources.Single().UnitCost)
+        NewResourceEditor().OkButton.PerformClick()
+        Assert.Equal(0D, AppState.Database.Resources(1).UnitCost)
     End Sub
 
     <Fact>
-    Public Sub Editing_replaces_the_resource_and_Delete_empties_its_tasks()
+    Public Sub Editing_keeps_the_resource_and_Delete_empties_its_tasks()
         ClickMenu("File", "Sample tasks")
         Dim commercial As clsRESOURCE = AppState.Database.Resources(0)
         GanttHelpers.OpenOrActivateForm(GLOBAL_DEFS.FORMS.MINICHART, True, True, commercial.ID)
@@ -51,6 +53,7 @@ Public Class ResourceTests
         editor.CostBox.Text = "90"
         editor.OkButton.PerformClick()
         Assert.Equal(90D, AppState.Database.Resources(0).UnitCost)
+        Assert.Equal(commercial.ID, AppState.Database.Resources(0).ID)
 
         Dim edited As clsRESOURCE = AppState.Database.Resources(0)
         GanttHelpers.OpenOrActivateForm(GLOBAL_DEFS.FORMS.MINICHART, True, True, edited.ID)

@@ -39,11 +39,15 @@ Public Class TaskEditFormTests
     End Sub
 
     <Fact>
-    Public Sub A_task_without_subject_is_named_after_its_order_and_ID()
-        NewTaskEditor().OkButton.PerformClick()
+    Public Sub A_task_without_subject_or_duration_is_named_after_its_order_and_ID_and_lasts_a_day()
+        Dim editor As TaskEditForm = NewTaskEditor()
+        editor.DurationBox.Text = String.Empty
+        editor.OkButton.PerformClick()
         Dim added As clsTASK = AppState.Database.Tasks.Single()
         Assert.Equal(0, added.Order)
         Assert.Equal("TASK 0|" & added.ID, added.Subject)
+        Assert.Equal(1, added.Duration)
+        Assert.Equal(added.StartDate, added.EndDate)
     End Sub
 
     <Fact>

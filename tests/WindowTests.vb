@@ -26,7 +26,7 @@ Public Class WindowTests
     End Sub
 
     <Fact>
-    Public Sub A_chosen_logo_is_scaled_written_to_the_settings_file_and_read_at_start()
+    Public Sub A_chosen_logo_is_scaled_written_to_the_settings_file_and_read_at_start_and_a_broken_one_refused()
         Dim picture As String = IO.Path.Combine(AppState.LogPath, "wide.png")
         Using wide As New Bitmap(600, 300)
             wide.Save(picture, Imaging.ImageFormat.Png)
@@ -38,6 +38,15 @@ Public Class WindowTests
         Assert.Equal(New Size(150, 75), logoWindow.LogoPictureBox.Image.Size)
         logoWindow.OkButton.PerformClick()
         Assert.True(IO.File.Exists(AppState.LogPath & GANTT3.NORREMEX.My.Resources.r_055))
+
+        ' A file that is no image is refused with a message and leaves the box empty.
+        Dim broken As String = IO.Path.Combine(AppState.LogPath, "broken.png")
+        IO.File.WriteAllText(broken, "not an image")
+        ClickMenu("Windows", "Logo")
+        logoWindow = FindForm(Of LogoSettingsForm)()
+        Assert.True(AnswerMessageBox("OK", Sub() ChooseFile(broken, "Open", Sub() Raise(logoWindow.LogoPictureBox, "OnClick", EventArgs.Empty))))
+        Assert.Null(logoWindow.LogoPictureBox.Image)
+        logoWindow.Close()
 
         AppState.Config = New clsCONFIG()
         Dim restarted As New Notifier()
