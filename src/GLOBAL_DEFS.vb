@@ -22,11 +22,11 @@ Friend Module GLOBAL_DEFS
         Public Const WORKINGTABLE As String = "ViewForm09"
         Public Const WAITING As String = "ViewForm12"
         Public Const TASKGAP As String = "DetailForm"
-        Public Shared ReadOnly EDITTHEME As String = ResourceStrings.axg(576356724)
-        Public Shared ReadOnly CHART As String = ResourceStrings.axg(576358883)
-        Public Shared ReadOnly TASKCOMMAND As String = ResourceStrings.axg(576368282)
-        Public Shared ReadOnly LANGUAGES As String = ResourceStrings.axg(576356377)
-        Public Shared ReadOnly MINICHART As String = ResourceStrings.axg(576360152)
+        Public Shared ReadOnly EDITTHEME As String = ResourceStrings.GetText(576356724)
+        Public Shared ReadOnly CHART As String = ResourceStrings.GetText(576358883)
+        Public Shared ReadOnly TASKCOMMAND As String = ResourceStrings.GetText(576368282)
+        Public Shared ReadOnly LANGUAGES As String = ResourceStrings.GetText(576356377)
+        Public Shared ReadOnly MINICHART As String = ResourceStrings.GetText(576360152)
     End Class
 
     Friend NotInheritable Class SYSTEM_SETTING_ITEM_NAME

@@ -45,29 +45,29 @@ Partial Class GanttForm
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
         ChartArea2.AxisX.IsLabelAutoFit = False
-        ChartArea2.AxisX.LabelStyle.Font = New System.Drawing.Font(ResourceStrings.axg(576357274), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        ChartArea2.AxisX.LabelStyle.Font = New System.Drawing.Font(ResourceStrings.GetText(576357274), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         ChartArea2.AxisY.IsLabelAutoFit = False
-        ChartArea2.AxisY.LabelStyle.Font = New System.Drawing.Font(ResourceStrings.axg(576357274), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        ChartArea2.AxisY.LabelStyle.Font = New System.Drawing.Font(ResourceStrings.GetText(576357274), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         StripLine2.BackColor = System.Drawing.Color.Red
-        StripLine2.Font = New System.Drawing.Font(ResourceStrings.axg(576357274), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        StripLine2.Font = New System.Drawing.Font(ResourceStrings.GetText(576357274), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         StripLine2.IntervalOffset = 30.0R
         StripLine2.StripWidth = 1.0R
-        StripLine2.Text = ResourceStrings.axg(576356870)
+        StripLine2.Text = ResourceStrings.GetText(576356870)
         ChartArea2.AxisY.StripLines.Add(StripLine2)
-        ChartArea2.Name = ResourceStrings.axg(576356882)
+        ChartArea2.Name = ResourceStrings.GetText(576356882)
         Me.GanttChart.ChartAreas.Add(ChartArea2)
         Me.GanttChart.Location = New System.Drawing.Point(12, 52)
-        Me.GanttChart.Name = ResourceStrings.axg(576356908)
-        Series2.ChartArea = ResourceStrings.axg(576356882)
+        Me.GanttChart.Name = ResourceStrings.GetText(576356908)
+        Series2.ChartArea = ResourceStrings.GetText(576356882)
         Series2.ChartType = System.Windows.Forms.DataVisualization.Charting.SeriesChartType.RangeBar
-        Series2.Font = New System.Drawing.Font(ResourceStrings.axg(576357274), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Series2.Legend = ResourceStrings.axg(576356926)
-        Series2.Name = ResourceStrings.axg(576356936)
+        Series2.Font = New System.Drawing.Font(ResourceStrings.GetText(576357274), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Series2.Legend = ResourceStrings.GetText(576356926)
+        Series2.Name = ResourceStrings.GetText(576356936)
         Series2.YValuesPerPoint = 2
-        Series3.ChartArea = ResourceStrings.axg(576356882)
+        Series3.ChartArea = ResourceStrings.GetText(576356882)
         Series3.ChartType = System.Windows.Forms.DataVisualization.Charting.SeriesChartType.RangeBar
-        Series3.Legend = ResourceStrings.axg(576356926)
-        Series3.Name = ResourceStrings.axg(576356955)
+        Series3.Legend = ResourceStrings.GetText(576356926)
+        Series3.Name = ResourceStrings.GetText(576356955)
         Series3.YValuesPerPoint = 2
         Me.GanttChart.Series.Add(Series2)
         Me.GanttChart.Series.Add(Series3)
@@ -75,21 +75,21 @@ Partial Class GanttForm
         Me.GanttChart.TabIndex = 0
         Me.GanttChart.TabStop = False
         Title1.Alignment = System.Drawing.ContentAlignment.BottomLeft
-        Title1.DockedToChartArea = ResourceStrings.axg(576356882)
+        Title1.DockedToChartArea = ResourceStrings.GetText(576356882)
         Title1.Docking = System.Windows.Forms.DataVisualization.Charting.Docking.Bottom
-        Title1.Font = New System.Drawing.Font(ResourceStrings.axg(576357274), 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Title1.Font = New System.Drawing.Font(ResourceStrings.GetText(576357274), 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Title1.ForeColor = System.Drawing.Color.DimGray
-        Title1.Name = ResourceStrings.axg(576356971)
-        Title1.Text = ResourceStrings.axg(576356984)
+        Title1.Name = ResourceStrings.GetText(576356971)
+        Title1.Text = ResourceStrings.GetText(576356984)
         Me.GanttChart.Titles.Add(Title1)
         '
         'CloseButton
         '
         Me.CloseButton.FlatAppearance.BorderSize = 0
         Me.CloseButton.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.CloseButton.Image = CType(resources.GetObject(ResourceStrings.axg(576356758)), System.Drawing.Image)
+        Me.CloseButton.Image = CType(resources.GetObject(ResourceStrings.GetText(576356758)), System.Drawing.Image)
         Me.CloseButton.Location = New System.Drawing.Point(12, 12)
-        Me.CloseButton.Name = ResourceStrings.axg(576356794)
+        Me.CloseButton.Name = ResourceStrings.GetText(576356794)
         Me.CloseButton.Size = New System.Drawing.Size(34, 34)
         Me.CloseButton.TabIndex = 90
         Me.CloseButton.UseVisualStyleBackColor = True
@@ -97,22 +97,22 @@ Partial Class GanttForm
         'TitleLabel
         '
         Me.TitleLabel.AutoSize = True
-        Me.TitleLabel.Font = New System.Drawing.Font(ResourceStrings.axg(576357274), 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TitleLabel.Font = New System.Drawing.Font(ResourceStrings.GetText(576357274), 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TitleLabel.ForeColor = System.Drawing.Color.DodgerBlue
         Me.TitleLabel.Location = New System.Drawing.Point(52, 18)
-        Me.TitleLabel.Name = ResourceStrings.axg(576356788)
+        Me.TitleLabel.Name = ResourceStrings.GetText(576356788)
         Me.TitleLabel.Size = New System.Drawing.Size(99, 23)
         Me.TitleLabel.TabIndex = 89
-        Me.TitleLabel.Text = ResourceStrings.axg(576356806)
+        Me.TitleLabel.Text = ResourceStrings.GetText(576356806)
         '
         'DownButton
         '
         Me.DownButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.DownButton.FlatAppearance.BorderSize = 0
         Me.DownButton.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.DownButton.Image = CType(resources.GetObject(ResourceStrings.axg(576356820)), System.Drawing.Image)
+        Me.DownButton.Image = CType(resources.GetObject(ResourceStrings.GetText(576356820)), System.Drawing.Image)
         Me.DownButton.Location = New System.Drawing.Point(502, 12)
-        Me.DownButton.Name = ResourceStrings.axg(576356857)
+        Me.DownButton.Name = ResourceStrings.GetText(576356857)
         Me.DownButton.Size = New System.Drawing.Size(34, 34)
         Me.DownButton.TabIndex = 97
         Me.DownButton.UseVisualStyleBackColor = True
@@ -122,9 +122,9 @@ Partial Class GanttForm
         Me.UpButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.UpButton.FlatAppearance.BorderSize = 0
         Me.UpButton.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.UpButton.Image = CType(resources.GetObject(ResourceStrings.axg(576356852)), System.Drawing.Image)
+        Me.UpButton.Image = CType(resources.GetObject(ResourceStrings.GetText(576356852)), System.Drawing.Image)
         Me.UpButton.Location = New System.Drawing.Point(542, 12)
-        Me.UpButton.Name = ResourceStrings.axg(576356635)
+        Me.UpButton.Name = ResourceStrings.GetText(576356635)
         Me.UpButton.Size = New System.Drawing.Size(34, 34)
         Me.UpButton.TabIndex = 96
         Me.UpButton.UseVisualStyleBackColor = True
@@ -134,9 +134,9 @@ Partial Class GanttForm
         Me.EraseButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.EraseButton.FlatAppearance.BorderSize = 0
         Me.EraseButton.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.EraseButton.Image = CType(resources.GetObject(ResourceStrings.axg(576356624)), System.Drawing.Image)
+        Me.EraseButton.Image = CType(resources.GetObject(ResourceStrings.GetText(576356624)), System.Drawing.Image)
         Me.EraseButton.Location = New System.Drawing.Point(604, 12)
-        Me.EraseButton.Name = ResourceStrings.axg(576356644)
+        Me.EraseButton.Name = ResourceStrings.GetText(576356644)
         Me.EraseButton.Size = New System.Drawing.Size(34, 34)
         Me.EraseButton.TabIndex = 94
         Me.EraseButton.UseVisualStyleBackColor = True
@@ -146,9 +146,9 @@ Partial Class GanttForm
         Me.DrawButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.DrawButton.FlatAppearance.BorderSize = 0
         Me.DrawButton.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.DrawButton.Image = CType(resources.GetObject(ResourceStrings.axg(576356662)), System.Drawing.Image)
+        Me.DrawButton.Image = CType(resources.GetObject(ResourceStrings.GetText(576356662)), System.Drawing.Image)
         Me.DrawButton.Location = New System.Drawing.Point(644, 12)
-        Me.DrawButton.Name = ResourceStrings.axg(576356699)
+        Me.DrawButton.Name = ResourceStrings.GetText(576356699)
         Me.DrawButton.Size = New System.Drawing.Size(34, 34)
         Me.DrawButton.TabIndex = 93
         Me.DrawButton.UseVisualStyleBackColor = True
@@ -158,9 +158,9 @@ Partial Class GanttForm
         Me.PrintButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.PrintButton.FlatAppearance.BorderSize = 0
         Me.PrintButton.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.PrintButton.Image = CType(resources.GetObject(ResourceStrings.axg(576356694)), System.Drawing.Image)
+        Me.PrintButton.Image = CType(resources.GetObject(ResourceStrings.GetText(576356694)), System.Drawing.Image)
         Me.PrintButton.Location = New System.Drawing.Point(703, 12)
-        Me.PrintButton.Name = ResourceStrings.axg(576356730)
+        Me.PrintButton.Name = ResourceStrings.GetText(576356730)
         Me.PrintButton.Size = New System.Drawing.Size(34, 34)
         Me.PrintButton.TabIndex = 92
         Me.PrintButton.UseVisualStyleBackColor = True
@@ -178,11 +178,11 @@ Partial Class GanttForm
         Me.Controls.Add(Me.CloseButton)
         Me.Controls.Add(Me.TitleLabel)
         Me.Controls.Add(Me.GanttChart)
-        Me.Font = New System.Drawing.Font(ResourceStrings.axg(576357274), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Font = New System.Drawing.Font(ResourceStrings.GetText(576357274), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.SizableToolWindow
-        Me.Name = ResourceStrings.axg(576356724)
+        Me.Name = ResourceStrings.GetText(576356724)
         Me.SizeGripStyle = System.Windows.Forms.SizeGripStyle.Show
-        Me.Text = ResourceStrings.axg(576356724)
+        Me.Text = ResourceStrings.GetText(576356724)
         CType(Me.GanttChart, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()

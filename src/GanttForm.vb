@@ -18,7 +18,7 @@ Friend Class GanttForm
 #Region "FORMS EVENTS"
     Private Sub GanttForm_Load(sender As Object, e As EventArgs) Handles Me.Load
         Me.Icon = Resources2.GetIcon2()
-        Me.Text = GanttHelpers.BuildAboutText() & ResourceStrings.axg(576356497)
+        Me.Text = GanttHelpers.BuildAboutText() & ResourceStrings.GetText(576356497)
         Me.BackColor = AppState.BackgroundColor
         ' Processes pending window messages before the reload, so queued event handlers can run
         ' here.
@@ -43,9 +43,9 @@ Friend Class GanttForm
     Private Function ToHTML() As String
         Dim r_IMAGE As Image, r_LOGO As Image
         Dim oSB As New Text.StringBuilder
-        Call ReportWriter.AppendReportHeader(oSB, ResourceStrings.axg(576356516))
+        Call ReportWriter.AppendReportHeader(oSB, ResourceStrings.GetText(576356516))
         r_LOGO = AppState.Config.Logo
-        Call ReportWriter.AppendImageSection(oSB, AppState.Database.Name, ResourceStrings.axg(576356535), r_LOGO)
+        Call ReportWriter.AppendImageSection(oSB, AppState.Database.Name, ResourceStrings.GetText(576356535), r_LOGO)
         ' The chart image goes through the system clipboard, which replaces whatever the user had
         ' copied. GetImage returns Nothing when the clipboard holds no image.
         Call GanttHelpers.CopyChartToClipboard(GanttChart)
@@ -71,53 +71,53 @@ Friend Class GanttForm
         GanttChart.BorderlineWidth = 1
 
         'LIMPIAR SERIES.
-        GanttChart.Series(ResourceStrings.axg(576356936)).Points.Clear()
-        GanttChart.Series(ResourceStrings.axg(576356955)).Points.Clear()
+        GanttChart.Series(ResourceStrings.GetText(576356936)).Points.Clear()
+        GanttChart.Series(ResourceStrings.GetText(576356955)).Points.Clear()
 
         'TIPOS DE GRAFICO PARA CADA VALOR BARRA.
-        GanttChart.Series(ResourceStrings.axg(576356936)).ChartType = DataVisualization.Charting.SeriesChartType.RangeBar
+        GanttChart.Series(ResourceStrings.GetText(576356936)).ChartType = DataVisualization.Charting.SeriesChartType.RangeBar
 
         'COLOR PARA CADA VALOR BARRA
 
-        GanttChart.Series(ResourceStrings.axg(576356936)).Color = System.Drawing.Color.FromArgb(0, 128, 255)
+        GanttChart.Series(ResourceStrings.GetText(576356936)).Color = System.Drawing.Color.FromArgb(0, 128, 255)
 
-        GanttChart.Series(ResourceStrings.axg(576356936)).ChartArea = ResourceStrings.axg(576356882)
+        GanttChart.Series(ResourceStrings.GetText(576356936)).ChartArea = ResourceStrings.GetText(576356882)
 
-        GanttChart.Series(ResourceStrings.axg(576356936)).XValueType = DataVisualization.Charting.ChartValueType.String
+        GanttChart.Series(ResourceStrings.GetText(576356936)).XValueType = DataVisualization.Charting.ChartValueType.String
         ' A range bar needs two Y values, the start and end dates as OLE Automation dates.
-        GanttChart.Series(ResourceStrings.axg(576356936)).YValuesPerPoint = 2
-        GanttChart.Series(ResourceStrings.axg(576356936)).YValueType = DataVisualization.Charting.ChartValueType.Date
+        GanttChart.Series(ResourceStrings.GetText(576356936)).YValuesPerPoint = 2
+        GanttChart.Series(ResourceStrings.GetText(576356936)).YValueType = DataVisualization.Charting.ChartValueType.Date
 
-        GanttChart.Series(ResourceStrings.axg(576356955)).ChartType = DataVisualization.Charting.SeriesChartType.RangeBar
+        GanttChart.Series(ResourceStrings.GetText(576356955)).ChartType = DataVisualization.Charting.SeriesChartType.RangeBar
         ' An alpha of 128 keeps the task colour visible under the progress overlay.
-        GanttChart.Series(ResourceStrings.axg(576356955)).Color = System.Drawing.Color.FromArgb(128, 80, 80, 80)
-        GanttChart.Series(ResourceStrings.axg(576356955)).ChartArea = ResourceStrings.axg(576356882)
+        GanttChart.Series(ResourceStrings.GetText(576356955)).Color = System.Drawing.Color.FromArgb(128, 80, 80, 80)
+        GanttChart.Series(ResourceStrings.GetText(576356955)).ChartArea = ResourceStrings.GetText(576356882)
 
-        GanttChart.Series(ResourceStrings.axg(576356955)).XValueType = DataVisualization.Charting.ChartValueType.String
-        GanttChart.Series(ResourceStrings.axg(576356955)).YValuesPerPoint = 2
-        GanttChart.Series(ResourceStrings.axg(576356955)).YValueType = DataVisualization.Charting.ChartValueType.Date
+        GanttChart.Series(ResourceStrings.GetText(576356955)).XValueType = DataVisualization.Charting.ChartValueType.String
+        GanttChart.Series(ResourceStrings.GetText(576356955)).YValuesPerPoint = 2
+        GanttChart.Series(ResourceStrings.GetText(576356955)).YValueType = DataVisualization.Charting.ChartValueType.Date
 
-        GanttChart.ChartAreas(ResourceStrings.axg(576356882)).AxisY.LabelStyle.Format = ResourceStrings.axg(576356548)
+        GanttChart.ChartAreas(ResourceStrings.GetText(576356882)).AxisY.LabelStyle.Format = ResourceStrings.GetText(576356548)
 
-        GanttChart.ChartAreas(ResourceStrings.axg(576356882)).AxisX.IsMarginVisible = True
-        GanttChart.ChartAreas(ResourceStrings.axg(576356882)).AxisY.IsMarginVisible = False
+        GanttChart.ChartAreas(ResourceStrings.GetText(576356882)).AxisX.IsMarginVisible = True
+        GanttChart.ChartAreas(ResourceStrings.GetText(576356882)).AxisY.IsMarginVisible = False
 
-        GanttChart.Series(ResourceStrings.axg(576356936))(ResourceStrings.axg(576356565)) = ResourceStrings.axg(576356600)
-        GanttChart.Series(ResourceStrings.axg(576356955))(ResourceStrings.axg(576356565)) = ResourceStrings.axg(576356600)
+        GanttChart.Series(ResourceStrings.GetText(576356936))(ResourceStrings.GetText(576356565)) = ResourceStrings.GetText(576356600)
+        GanttChart.Series(ResourceStrings.GetText(576356955))(ResourceStrings.GetText(576356565)) = ResourceStrings.GetText(576356600)
 
         ' An interval of 1 labels every task row instead of letting the chart skip labels.
-        GanttChart.ChartAreas(ResourceStrings.axg(576356882)).AxisX.Interval = 1
+        GanttChart.ChartAreas(ResourceStrings.GetText(576356882)).AxisX.Interval = 1
         ' Reversing the category axis changes which end of the chart the first row appears at.
-        GanttChart.ChartAreas(ResourceStrings.axg(576356882)).AxisX.IsReversed = True
-        GanttChart.ChartAreas(ResourceStrings.axg(576356882)).AxisY.IntervalType = DataVisualization.Charting.DateTimeIntervalType.Days
+        GanttChart.ChartAreas(ResourceStrings.GetText(576356882)).AxisX.IsReversed = True
+        GanttChart.ChartAreas(ResourceStrings.GetText(576356882)).AxisY.IntervalType = DataVisualization.Charting.DateTimeIntervalType.Days
 
-        GanttChart.ChartAreas(ResourceStrings.axg(576356882)).AxisY.MajorGrid.LineColor = Color.Gray
-        GanttChart.ChartAreas(ResourceStrings.axg(576356882)).AxisY.MinorGrid.Interval = 1
-        GanttChart.ChartAreas(ResourceStrings.axg(576356882)).AxisY.MinorGrid.IntervalType = DataVisualization.Charting.DateTimeIntervalType.Days
-        GanttChart.ChartAreas(ResourceStrings.axg(576356882)).AxisY.MinorGrid.LineColor = Color.Gainsboro
-        GanttChart.ChartAreas(ResourceStrings.axg(576356882)).AxisY.MinorGrid.Enabled = True
+        GanttChart.ChartAreas(ResourceStrings.GetText(576356882)).AxisY.MajorGrid.LineColor = Color.Gray
+        GanttChart.ChartAreas(ResourceStrings.GetText(576356882)).AxisY.MinorGrid.Interval = 1
+        GanttChart.ChartAreas(ResourceStrings.GetText(576356882)).AxisY.MinorGrid.IntervalType = DataVisualization.Charting.DateTimeIntervalType.Days
+        GanttChart.ChartAreas(ResourceStrings.GetText(576356882)).AxisY.MinorGrid.LineColor = Color.Gainsboro
+        GanttChart.ChartAreas(ResourceStrings.GetText(576356882)).AxisY.MinorGrid.Enabled = True
 
-        GanttChart.ChartAreas(ResourceStrings.axg(576356882)).AxisX.MajorGrid.LineColor = Color.Gray
+        GanttChart.ChartAreas(ResourceStrings.GetText(576356882)).AxisX.MajorGrid.LineColor = Color.Gray
 
         GanttChart.BorderlineColor = Color.Black
         GanttChart.BorderlineDashStyle = DataVisualization.Charting.ChartDashStyle.Solid
@@ -156,7 +156,7 @@ Friend Class GanttForm
                     clrRELLENO = clsTK.TaskColor
                     'PASO EL % AVANCE AL EXCAL NECESARIO PARA GRAFICO
                     dblPERCENT = GanttHelpers.ProgressToStep(clsTK)
-                    DtpEND.Label = clsTK.Progress.ToString & ResourceStrings.axg(576356596)
+                    DtpEND.Label = clsTK.Progress.ToString & ResourceStrings.GetText(576356596)
                 End If
 
                 ' The X value is the task order, so each task gets its own row. Tasks that share
@@ -176,7 +176,7 @@ Friend Class GanttForm
                 ' Subjects longer than 10 characters are cut to 10 and given a suffix, which keeps
                 ' the row labels narrow.
                 If clsTK.Subject.Length > 10 Then
-                    DtpEND.AxisLabel = clsTK.Subject.Substring(0, 10) & ResourceStrings.axg(576356355)
+                    DtpEND.AxisLabel = clsTK.Subject.Substring(0, 10) & ResourceStrings.GetText(576356355)
                 Else
                     DtpEND.AxisLabel = clsTK.Subject
                 End If
@@ -190,20 +190,20 @@ Friend Class GanttForm
                 ' Each task adds one point to both series in the same order. A point index from
                 ' either series therefore names the same task in Series(0), which the mouse
                 ' handlers rely on. Keep these two adds together.
-                GanttChart.Series(ResourceStrings.axg(576356936)).Points.Add(DtpEND)
-                GanttChart.Series(ResourceStrings.axg(576356955)).Points.Add(DtpSTART)
+                GanttChart.Series(ResourceStrings.GetText(576356936)).Points.Add(DtpEND)
+                GanttChart.Series(ResourceStrings.GetText(576356955)).Points.Add(DtpSTART)
 
             Next
 
             ' Marks today as a one-day band on the date axis, beginning at midnight.
-            GanttChart.ChartAreas(ResourceStrings.axg(576356882)).AxisY.StripLines(0).IntervalOffset = Date.Today.ToOADate
-            GanttChart.ChartAreas(ResourceStrings.axg(576356882)).AxisY.StripLines(0).BackColor = System.Drawing.Color.FromArgb(128, Color.DodgerBlue)
-            GanttChart.ChartAreas(ResourceStrings.axg(576356882)).AxisY.StripLines(0).StripWidth = 1
+            GanttChart.ChartAreas(ResourceStrings.GetText(576356882)).AxisY.StripLines(0).IntervalOffset = Date.Today.ToOADate
+            GanttChart.ChartAreas(ResourceStrings.GetText(576356882)).AxisY.StripLines(0).BackColor = System.Drawing.Color.FromArgb(128, Color.DodgerBlue)
+            GanttChart.ChartAreas(ResourceStrings.GetText(576356882)).AxisY.StripLines(0).StripWidth = 1
 
             ' The date range is only set when tasks exist. With no tasks the series stay empty and
             ' the previous axis range remains.
-            GanttChart.ChartAreas(ResourceStrings.axg(576356882)).AxisY.Minimum = GanttHelpers.GetProjectStart
-            GanttChart.ChartAreas(ResourceStrings.axg(576356882)).AxisY.Maximum = GanttHelpers.GetProjectEnd
+            GanttChart.ChartAreas(ResourceStrings.GetText(576356882)).AxisY.Minimum = GanttHelpers.GetProjectStart
+            GanttChart.ChartAreas(ResourceStrings.GetText(576356882)).AxisY.Maximum = GanttHelpers.GetProjectEnd
 
         End If
 
@@ -277,7 +277,7 @@ Friend Class GanttForm
             DtpPOINT.BackHatchStyle = DataVisualization.Charting.ChartHatchStyle.Percent25
             DtpPOINT.BorderWidth = 2
             ' Opens or brings forward the detail form for the clicked task's ID.
-            Call GanttHelpers.OpenOrActivateForm(ResourceStrings.axg(576356377), True, True, DtpPOINT.Tag.ToString)
+            Call GanttHelpers.OpenOrActivateForm(ResourceStrings.GetText(576356377), True, True, DtpPOINT.Tag.ToString)
             strCLICKED_ID = DtpPOINT.Tag.ToString
         Else
             Me.Cursor = Cursors.Default
@@ -342,10 +342,10 @@ Friend Class GanttForm
         If strCLICKED_ID <> String.Empty Then
             ' The order is changed, then the list is sorted and redrawn so the rows follow it, and
             ' only after that is the database updated.
-            GanttHelpers.MoveTask(AppState.Database.Tasks, strCLICKED_ID, ResourceStrings.axg(576356395))
+            GanttHelpers.MoveTask(AppState.Database.Tasks, strCLICKED_ID, ResourceStrings.GetText(576356395))
             AppState.Database.Tasks.Sort()
             Call Reload()
-            AppState.Database.Update(ResourceStrings.axg(576356386))
+            AppState.Database.Update(ResourceStrings.GetText(576356386))
         End If
 
     End Sub
@@ -354,10 +354,10 @@ Friend Class GanttForm
 
         If strCLICKED_ID <> String.Empty Then
 
-            GanttHelpers.MoveTask(AppState.Database.Tasks, strCLICKED_ID, ResourceStrings.axg(576356424))
+            GanttHelpers.MoveTask(AppState.Database.Tasks, strCLICKED_ID, ResourceStrings.GetText(576356424))
             AppState.Database.Tasks.Sort()
             Call Reload()
-            AppState.Database.Update(ResourceStrings.axg(576356386))
+            AppState.Database.Update(ResourceStrings.GetText(576356386))
 
         End If
 

@@ -10,9 +10,9 @@ Friend NotInheritable Class LANGUAGES
     Public Shared Function LANGUAGE_ITEM(ByVal KEY As String) As String
         Select Case KEY
             Case "UP"
-                Return ResourceStrings.axg(576356424)
+                Return ResourceStrings.GetText(576356424)
             Case "DOWN"
-                Return ResourceStrings.axg(576356395)
+                Return ResourceStrings.GetText(576356395)
             Case "RESOURCE_COMMERCIAL"
                 Return "Commercial"
             Case "RESOURCE_PROGRAMMER"

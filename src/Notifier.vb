@@ -18,8 +18,8 @@ Friend NotInheritable Class Notifier
 
         Dim windowsMenu As New ToolStripMenuItem("Windows")
         AddWindowItem(windowsMenu, "Gantt chart", GLOBAL_DEFS.FORMS.EDITTHEME, String.Empty)
-        AddWindowItem(windowsMenu, "Tasks", GLOBAL_DEFS.FORMS.CHART, ResourceStrings.axg(576358671))
-        AddWindowItem(windowsMenu, "Resources", GLOBAL_DEFS.FORMS.CHART, ResourceStrings.axg(576358697))
+        AddWindowItem(windowsMenu, "Tasks", GLOBAL_DEFS.FORMS.CHART, ResourceStrings.GetText(576358671))
+        AddWindowItem(windowsMenu, "Resources", GLOBAL_DEFS.FORMS.CHART, ResourceStrings.GetText(576358697))
         AddWindowItem(windowsMenu, "New task", GLOBAL_DEFS.FORMS.LANGUAGES, String.Empty)
         AddWindowItem(windowsMenu, "New resource", GLOBAL_DEFS.FORMS.MINICHART, String.Empty)
         AddWindowItem(windowsMenu, "Resource chart", GLOBAL_DEFS.FORMS.RESOURCES, String.Empty)

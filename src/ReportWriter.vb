@@ -155,23 +155,23 @@ Friend NotInheritable Class ReportWriter
     ''' </summary>
     Public Shared Sub AppendReportHeader(ByRef a_sb As StringBuilder, title As String)
 
-        a_sb.AppendLine(ResourceStrings.axg(576364693))
-        a_sb.AppendLine(ResourceStrings.axg(576364735))
-        a_sb.AppendLine(ResourceStrings.axg(576364746))
-        a_sb.AppendLine(ResourceStrings.axg(576364762))
+        a_sb.AppendLine(ResourceStrings.GetText(576364693))
+        a_sb.AppendLine(ResourceStrings.GetText(576364735))
+        a_sb.AppendLine(ResourceStrings.GetText(576364746))
+        a_sb.AppendLine(ResourceStrings.GetText(576364762))
         ' The title is inserted unchanged between two fixed fragments.
-        a_sb.AppendLine(ResourceStrings.axg(576364585) & title & ResourceStrings.axg(576364619))
-        a_sb.AppendLine(ResourceStrings.axg(576364612))
-        a_sb.AppendLine(ResourceStrings.axg(576364671))
-        a_sb.AppendLine(ResourceStrings.axg(576366556))
-        a_sb.AppendLine(ResourceStrings.axg(576366348))
-        a_sb.AppendLine(ResourceStrings.axg(576366247))
-        a_sb.AppendLine(ResourceStrings.axg(576366205))
-        a_sb.AppendLine(ResourceStrings.axg(576365878))
-        a_sb.AppendLine(ResourceStrings.axg(576365718))
-        a_sb.AppendLine(ResourceStrings.axg(576365812))
-        a_sb.AppendLine(ResourceStrings.axg(576365598))
-        a_sb.AppendLine(ResourceStrings.axg(576365613))
+        a_sb.AppendLine(ResourceStrings.GetText(576364585) & title & ResourceStrings.GetText(576364619))
+        a_sb.AppendLine(ResourceStrings.GetText(576364612))
+        a_sb.AppendLine(ResourceStrings.GetText(576364671))
+        a_sb.AppendLine(ResourceStrings.GetText(576366556))
+        a_sb.AppendLine(ResourceStrings.GetText(576366348))
+        a_sb.AppendLine(ResourceStrings.GetText(576366247))
+        a_sb.AppendLine(ResourceStrings.GetText(576366205))
+        a_sb.AppendLine(ResourceStrings.GetText(576365878))
+        a_sb.AppendLine(ResourceStrings.GetText(576365718))
+        a_sb.AppendLine(ResourceStrings.GetText(576365812))
+        a_sb.AppendLine(ResourceStrings.GetText(576365598))
+        a_sb.AppendLine(ResourceStrings.GetText(576365613))
 
     End Sub
 
@@ -191,24 +191,24 @@ Friend NotInheritable Class ReportWriter
             imgH = imgFile.Height
         End If
 
-        a_sb.AppendLine(ResourceStrings.axg(576365629))
-        a_sb.AppendLine(ResourceStrings.axg(576365671))
-        a_sb.AppendLine(ResourceStrings.axg(576365681))
+        a_sb.AppendLine(ResourceStrings.GetText(576365629))
+        a_sb.AppendLine(ResourceStrings.GetText(576365671))
+        a_sb.AppendLine(ResourceStrings.GetText(576365681))
 
         If imgFile IsNot Nothing Then
             ' The quote after imgSrc closes the attribute, so the preceding fragment must leave
             ' the src value open.
-            a_sb.AppendLine(ResourceStrings.axg(576367507) & imgSrc & """ alt="""" width=""" & imgW.ToString() & """ height=""" & imgH.ToString() & """>")
+            a_sb.AppendLine(ResourceStrings.GetText(576367507) & imgSrc & """ alt="""" width=""" & imgW.ToString() & """ height=""" & imgH.ToString() & """>")
         End If
 
-        a_sb.AppendLine(ResourceStrings.axg(576367553))
-        a_sb.AppendLine(ResourceStrings.axg(576367574))
+        a_sb.AppendLine(ResourceStrings.GetText(576367553))
+        a_sb.AppendLine(ResourceStrings.GetText(576367574))
         ' Caption and description go in unchanged, and each closes its own div.
-        a_sb.AppendLine(ResourceStrings.axg(576367588) & caption & "</div>")
-        a_sb.AppendLine(ResourceStrings.axg(576367384) & description & "</div>")
-        a_sb.AppendLine(ResourceStrings.axg(576367553))
-        a_sb.AppendLine(ResourceStrings.axg(576367421))
-        a_sb.AppendLine(ResourceStrings.axg(576367438))
+        a_sb.AppendLine(ResourceStrings.GetText(576367588) & caption & "</div>")
+        a_sb.AppendLine(ResourceStrings.GetText(576367384) & description & "</div>")
+        a_sb.AppendLine(ResourceStrings.GetText(576367553))
+        a_sb.AppendLine(ResourceStrings.GetText(576367421))
+        a_sb.AppendLine(ResourceStrings.GetText(576367438))
 
     End Sub
 
@@ -217,12 +217,12 @@ Friend NotInheritable Class ReportWriter
     ''' </summary>
     Public Shared Sub AppendReportFooter(ByRef a_sb As StringBuilder)
 
-        a_sb.AppendLine(ResourceStrings.axg(576367455))
-        a_sb.AppendLine(ResourceStrings.axg(576367487))
-        a_sb.AppendLine(ResourceStrings.axg(576367251))
-        a_sb.AppendLine(ResourceStrings.axg(576367355))
-        a_sb.AppendLine(ResourceStrings.axg(576367113))
-        a_sb.AppendLine(ResourceStrings.axg(576367128))
+        a_sb.AppendLine(ResourceStrings.GetText(576367455))
+        a_sb.AppendLine(ResourceStrings.GetText(576367487))
+        a_sb.AppendLine(ResourceStrings.GetText(576367251))
+        a_sb.AppendLine(ResourceStrings.GetText(576367355))
+        a_sb.AppendLine(ResourceStrings.GetText(576367113))
+        a_sb.AppendLine(ResourceStrings.GetText(576367128))
 
     End Sub
 

@@ -1,13 +1,13 @@
 ''' <summary>
 ''' The program's own hidden string table is not in these sources. Each member gives what its
-''' callers can run with: axg the id's own digits, GetString an empty string.
+''' callers can run with: GetText the id's own digits, GetString an empty string.
 ''' </summary>
 Friend NotInheritable Class ResourceStrings
 
     ''' <summary>
     ''' The id's digits, so that names and keys built from the same id meet and differ from others.
     ''' </summary>
-    Public Shared Function axg(ByVal id As Integer) As String
+    Public Shared Function GetText(ByVal id As Integer) As String
         Return id.ToString(Globalization.CultureInfo.InvariantCulture)
     End Function
 

@@ -40,22 +40,22 @@ Partial Class TaskListForm
         'TitleLabel
         '
         Me.TitleLabel.AutoSize = True
-        Me.TitleLabel.Font = New System.Drawing.Font(ResourceStrings.axg(576357274), 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TitleLabel.Font = New System.Drawing.Font(ResourceStrings.GetText(576357274), 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TitleLabel.ForeColor = System.Drawing.Color.DodgerBlue
         Me.TitleLabel.Location = New System.Drawing.Point(52, 18)
-        Me.TitleLabel.Name = ResourceStrings.axg(576356788)
+        Me.TitleLabel.Name = ResourceStrings.GetText(576356788)
         Me.TitleLabel.Size = New System.Drawing.Size(36, 23)
         Me.TitleLabel.TabIndex = 77
-        Me.TitleLabel.Text = ResourceStrings.axg(576358852)
+        Me.TitleLabel.Text = ResourceStrings.GetText(576358852)
         '
         'PrintButton
         '
         Me.PrintButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.PrintButton.FlatAppearance.BorderSize = 0
         Me.PrintButton.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.PrintButton.Image = CType(resources.GetObject(ResourceStrings.axg(576356694)), System.Drawing.Image)
+        Me.PrintButton.Image = CType(resources.GetObject(ResourceStrings.GetText(576356694)), System.Drawing.Image)
         Me.PrintButton.Location = New System.Drawing.Point(657, 12)
-        Me.PrintButton.Name = ResourceStrings.axg(576356730)
+        Me.PrintButton.Name = ResourceStrings.GetText(576356730)
         Me.PrintButton.Size = New System.Drawing.Size(34, 34)
         Me.PrintButton.TabIndex = 89
         Me.PrintButton.UseVisualStyleBackColor = True
@@ -65,9 +65,9 @@ Partial Class TaskListForm
         Me.DownButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.DownButton.FlatAppearance.BorderSize = 0
         Me.DownButton.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.DownButton.Image = CType(resources.GetObject(ResourceStrings.axg(576356820)), System.Drawing.Image)
+        Me.DownButton.Image = CType(resources.GetObject(ResourceStrings.GetText(576356820)), System.Drawing.Image)
         Me.DownButton.Location = New System.Drawing.Point(584, 12)
-        Me.DownButton.Name = ResourceStrings.axg(576356857)
+        Me.DownButton.Name = ResourceStrings.GetText(576356857)
         Me.DownButton.Size = New System.Drawing.Size(34, 34)
         Me.DownButton.TabIndex = 94
         Me.DownButton.UseVisualStyleBackColor = True
@@ -77,9 +77,9 @@ Partial Class TaskListForm
         Me.UpButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.UpButton.FlatAppearance.BorderSize = 0
         Me.UpButton.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.UpButton.Image = CType(resources.GetObject(ResourceStrings.axg(576356852)), System.Drawing.Image)
+        Me.UpButton.Image = CType(resources.GetObject(ResourceStrings.GetText(576356852)), System.Drawing.Image)
         Me.UpButton.Location = New System.Drawing.Point(544, 12)
-        Me.UpButton.Name = ResourceStrings.axg(576356635)
+        Me.UpButton.Name = ResourceStrings.GetText(576356635)
         Me.UpButton.Size = New System.Drawing.Size(34, 34)
         Me.UpButton.TabIndex = 95
         Me.UpButton.UseVisualStyleBackColor = True
@@ -88,9 +88,9 @@ Partial Class TaskListForm
         '
         Me.CloseButton.FlatAppearance.BorderSize = 0
         Me.CloseButton.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.CloseButton.Image = CType(resources.GetObject(ResourceStrings.axg(576356758)), System.Drawing.Image)
+        Me.CloseButton.Image = CType(resources.GetObject(ResourceStrings.GetText(576356758)), System.Drawing.Image)
         Me.CloseButton.Location = New System.Drawing.Point(12, 12)
-        Me.CloseButton.Name = ResourceStrings.axg(576356794)
+        Me.CloseButton.Name = ResourceStrings.GetText(576356794)
         Me.CloseButton.Size = New System.Drawing.Size(34, 34)
         Me.CloseButton.TabIndex = 96
         Me.CloseButton.UseVisualStyleBackColor = True
@@ -112,7 +112,7 @@ Partial Class TaskListForm
         Me.ListGrid.ColumnHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.[Single]
         DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle2.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
-        DataGridViewCellStyle2.Font = New System.Drawing.Font(ResourceStrings.axg(576357274), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle2.Font = New System.Drawing.Font(ResourceStrings.GetText(576357274), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         DataGridViewCellStyle2.ForeColor = System.Drawing.Color.Black
         DataGridViewCellStyle2.SelectionBackColor = System.Drawing.SystemColors.Highlight
         DataGridViewCellStyle2.SelectionForeColor = System.Drawing.SystemColors.HighlightText
@@ -124,12 +124,12 @@ Partial Class TaskListForm
         Me.ListGrid.GridColor = System.Drawing.Color.Silver
         Me.ListGrid.Location = New System.Drawing.Point(12, 52)
         Me.ListGrid.MultiSelect = False
-        Me.ListGrid.Name = ResourceStrings.axg(576358865)
+        Me.ListGrid.Name = ResourceStrings.GetText(576358865)
         Me.ListGrid.ReadOnly = True
         Me.ListGrid.RowHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.[Single]
         DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle3.BackColor = System.Drawing.Color.Gainsboro
-        DataGridViewCellStyle3.Font = New System.Drawing.Font(ResourceStrings.axg(576357274), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle3.Font = New System.Drawing.Font(ResourceStrings.GetText(576357274), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         DataGridViewCellStyle3.ForeColor = System.Drawing.Color.Black
         DataGridViewCellStyle3.SelectionBackColor = System.Drawing.Color.FromArgb(CType(CType(100, Byte), Integer), CType(CType(139, Byte), Integer), CType(CType(203, Byte), Integer))
         DataGridViewCellStyle3.SelectionForeColor = System.Drawing.Color.White
@@ -153,12 +153,12 @@ Partial Class TaskListForm
         Me.Controls.Add(Me.ListGrid)
         Me.Controls.Add(Me.PrintButton)
         Me.Controls.Add(Me.TitleLabel)
-        Me.Font = New System.Drawing.Font(ResourceStrings.axg(576357274), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Font = New System.Drawing.Font(ResourceStrings.GetText(576357274), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.SizableToolWindow
-        Me.Name = ResourceStrings.axg(576358883)
+        Me.Name = ResourceStrings.GetText(576358883)
         Me.SizeGripStyle = System.Windows.Forms.SizeGripStyle.Show
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = ResourceStrings.axg(576358883)
+        Me.Text = ResourceStrings.GetText(576358883)
         CType(Me.ListGrid, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()

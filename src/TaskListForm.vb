@@ -42,7 +42,7 @@ Friend Class TaskListForm
 
         ' Task, resource and search modes replace this title in SetWindowSide. It stays only when
         ' the window type is empty.
-        Me.Text = GanttHelpers.BuildAboutText() & ResourceStrings.axg(576358909)
+        Me.Text = GanttHelpers.BuildAboutText() & ResourceStrings.GetText(576358909)
         'use the same color as window color's project for this windows
         Me.BackColor = AppState.BackgroundColor
         ' Processes pending window messages so the new colour is painted before the grid is
@@ -76,21 +76,21 @@ Friend Class TaskListForm
     ''' </summary>
     Private Sub SetWindowSide()
         'if the user open this window from the "TASKS's tab", show a list of tasks and download / upload for set the order
-        If strWindowType = ResourceStrings.axg(576358671) Then
+        If strWindowType = ResourceStrings.GetText(576358671) Then
             UpButton.Visible = True
             DownButton.Visible = True
 
-            Me.Text = GanttHelpers.BuildAboutText() & ResourceStrings.axg(576358661)
+            Me.Text = GanttHelpers.BuildAboutText() & ResourceStrings.GetText(576358661)
 
             'show the list of tasks
             ShowListOfTask(AppState.Database.Tasks)
 
             'if the user open this window from the "RESOURCES's tab", show a list of resources and NOT  "download / upload" to set the order
-        ElseIf strWindowType = ResourceStrings.axg(576358697) Then
+        ElseIf strWindowType = ResourceStrings.GetText(576358697) Then
             UpButton.Visible = False
             DownButton.Visible = False
 
-            Me.Text = GanttHelpers.BuildAboutText() & ResourceStrings.axg(576358695)
+            Me.Text = GanttHelpers.BuildAboutText() & ResourceStrings.GetText(576358695)
 
             'show the list of resources
             ShowListOfResource(AppState.Database.Resources)
@@ -100,7 +100,7 @@ Friend Class TaskListForm
                 Exit Sub
             End If
 
-            Me.Text = GanttHelpers.BuildAboutText() & ResourceStrings.axg(576358735)
+            Me.Text = GanttHelpers.BuildAboutText() & ResourceStrings.GetText(576358735)
             'if the user search a task then show a list of tasks and NOT "download / upload" 
             FilterTasks(strWindowType)
         End If
@@ -133,25 +133,25 @@ Friend Class TaskListForm
         ' differ. This means AddGridColumn always starts from an empty column set.
         ListGrid.SuspendLayout()
         ListGrid.Rows.Clear()
-        ' Every layout must keep the column named axg(576358738) holding the ID. The click
+        ' Every layout must keep the column named GetText(576358738) holding the ID. The click
         ' handlers and the Up/Down reselection look the ID up by that column name.
         ListGrid.Columns.Clear()
 
         ' verifie si les collones existe  
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576358738), ResourceStrings.axg(576358738), 100, False)
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576358761), ResourceStrings.axg(576358758), 200, True)
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576358775), ResourceStrings.axg(576358528), 50, True)
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576358544), String.Empty, 50, False)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576358738), ResourceStrings.GetText(576358738), 100, False)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576358761), ResourceStrings.GetText(576358758), 200, True)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576358775), ResourceStrings.GetText(576358528), 50, True)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576358544), String.Empty, 50, False)
 
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576358573), String.Empty, 50, False)
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576358585), String.Empty, 50, False)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576358573), String.Empty, 50, False)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576358585), String.Empty, 50, False)
 
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576358582), String.Empty, 50, False)
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576358592), String.Empty, 50, False)
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576358612), String.Empty, 50, False)
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576358628), String.Empty, 50, False)
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576358408), String.Empty, 50, False)
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576358426), String.Empty, 50, False)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576358582), String.Empty, 50, False)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576358592), String.Empty, 50, False)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576358612), String.Empty, 50, False)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576358628), String.Empty, 50, False)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576358408), String.Empty, 50, False)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576358426), String.Empty, 50, False)
 
         n = 0
         For Each objRESOURCE In pList
@@ -159,10 +159,10 @@ Friend Class TaskListForm
             n = ListGrid.Rows.Add
 
             ' rempli chaque collone
-            ListGrid.Rows(n).Cells(ResourceStrings.axg(576358738)).Value = objRESOURCE.ID
-            ListGrid.Rows(n).Cells(ResourceStrings.axg(576358761)).Value = objRESOURCE.Name
+            ListGrid.Rows(n).Cells(ResourceStrings.GetText(576358738)).Value = objRESOURCE.ID
+            ListGrid.Rows(n).Cells(ResourceStrings.GetText(576358761)).Value = objRESOURCE.Name
 
-            ListGrid.Rows(n).Cells(ResourceStrings.axg(576358775)).Value = objRESOURCE.UnitCost.ToString
+            ListGrid.Rows(n).Cells(ResourceStrings.GetText(576358775)).Value = objRESOURCE.UnitCost.ToString
             n += 1
         Next
 
@@ -180,37 +180,37 @@ Friend Class TaskListForm
         ListGrid.Columns.Clear()
 
         'verifie si les collones existe  ou ajoute les
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576358738), ResourceStrings.axg(576358738), 100, False)
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576358423), ResourceStrings.axg(576358423), 100, False)
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576358445), ResourceStrings.axg(576358445), 100, True)
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576358463), ResourceStrings.axg(576358479), 100, True)
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576358494), ResourceStrings.axg(576358494), 100, True)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576358738), ResourceStrings.GetText(576358738), 100, False)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576358423), ResourceStrings.GetText(576358423), 100, False)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576358445), ResourceStrings.GetText(576358445), 100, True)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576358463), ResourceStrings.GetText(576358479), 100, True)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576358494), ResourceStrings.GetText(576358494), 100, True)
 
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576358511), ResourceStrings.axg(576358521), 100, True)
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576360330), ResourceStrings.axg(576360344), 50, True)
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576360360), ResourceStrings.axg(576360360), 100, True)
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576358758), ResourceStrings.axg(576358758), 100, True)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576358511), ResourceStrings.GetText(576358521), 100, True)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576360330), ResourceStrings.GetText(576360344), 50, True)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576360360), ResourceStrings.GetText(576360360), 100, True)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576358758), ResourceStrings.GetText(576358758), 100, True)
 
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576360377), String.Empty, 50, False)
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576358544), String.Empty, 50, False)
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576360392), String.Empty, 50, False)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576360377), String.Empty, 50, False)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576358544), String.Empty, 50, False)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576360392), String.Empty, 50, False)
 
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576360410), String.Empty, 50, False)
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576360404), String.Empty, 50, False)
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576360416), String.Empty, 50, False)
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576358585), String.Empty, 50, False)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576360410), String.Empty, 50, False)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576360404), String.Empty, 50, False)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576360416), String.Empty, 50, False)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576358585), String.Empty, 50, False)
 
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576358426), String.Empty, 50, False)
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576360444), String.Empty, 50, False)
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576360204), String.Empty, 50, False)
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576360216), String.Empty, 50, False)
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576360212), String.Empty, 50, False)
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576360229), String.Empty, 50, False)
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576360245), String.Empty, 50, False)
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576360256), String.Empty, 50, False)
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576360272), String.Empty, 50, False)
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576360293), String.Empty, 50, False)
-        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.axg(576360310), String.Empty, 50, False)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576358426), String.Empty, 50, False)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576360444), String.Empty, 50, False)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576360204), String.Empty, 50, False)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576360216), String.Empty, 50, False)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576360212), String.Empty, 50, False)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576360229), String.Empty, 50, False)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576360245), String.Empty, 50, False)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576360256), String.Empty, 50, False)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576360272), String.Empty, 50, False)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576360293), String.Empty, 50, False)
+        GanttHelpers.AddGridColumn(ListGrid, ResourceStrings.GetText(576360310), String.Empty, 50, False)
 
         n = 0
         For Each objTASK In pList
@@ -218,15 +218,15 @@ Friend Class TaskListForm
             n = ListGrid.Rows.Add
 
             ' rempli chaque collone
-            ListGrid.Rows(n).Cells(ResourceStrings.axg(576358738)).Value = objTASK.ID
-            ListGrid.Rows(n).Cells(ResourceStrings.axg(576358423)).Value = objTASK.IDP
-            ListGrid.Rows(n).Cells(ResourceStrings.axg(576358445)).Value = objTASK.Subject
-            ListGrid.Rows(n).Cells(ResourceStrings.axg(576358463)).Value = objTASK.StartDate
-            ListGrid.Rows(n).Cells(ResourceStrings.axg(576358494)).Value = objTASK.Duration.ToString
-            ListGrid.Rows(n).Cells(ResourceStrings.axg(576358511)).Value = objTASK.EndDate
-            ListGrid.Rows(n).Cells(ResourceStrings.axg(576360330)).Value = objTASK.IsMilestone.ToString
-            ListGrid.Rows(n).Cells(ResourceStrings.axg(576360360)).Value = (objTASK.Progress.ToString & ResourceStrings.axg(576360076))
-            ListGrid.Rows(n).Cells(ResourceStrings.axg(576358758)).Value = objTASK.Resource
+            ListGrid.Rows(n).Cells(ResourceStrings.GetText(576358738)).Value = objTASK.ID
+            ListGrid.Rows(n).Cells(ResourceStrings.GetText(576358423)).Value = objTASK.IDP
+            ListGrid.Rows(n).Cells(ResourceStrings.GetText(576358445)).Value = objTASK.Subject
+            ListGrid.Rows(n).Cells(ResourceStrings.GetText(576358463)).Value = objTASK.StartDate
+            ListGrid.Rows(n).Cells(ResourceStrings.GetText(576358494)).Value = objTASK.Duration.ToString
+            ListGrid.Rows(n).Cells(ResourceStrings.GetText(576358511)).Value = objTASK.EndDate
+            ListGrid.Rows(n).Cells(ResourceStrings.GetText(576360330)).Value = objTASK.IsMilestone.ToString
+            ListGrid.Rows(n).Cells(ResourceStrings.GetText(576360360)).Value = (objTASK.Progress.ToString & ResourceStrings.GetText(576360076))
+            ListGrid.Rows(n).Cells(ResourceStrings.GetText(576358758)).Value = objTASK.Resource
 
 
             n += 1
@@ -245,17 +245,17 @@ Friend Class TaskListForm
         Dim logoimg As System.Drawing.Image
         Dim html As New System.Text.StringBuilder
 
-        ReportWriter.AppendReportHeader(html, ResourceStrings.axg(576356516))
+        ReportWriter.AppendReportHeader(html, ResourceStrings.GetText(576356516))
 
         'define a logo.
         logoimg = AppState.Config.Logo
 
         ' When the window type matches neither value, no image section is written. Header, grid
         ' and footer are always written, in that order.
-        If strWindowType = ResourceStrings.axg(576360068) Then
-            ReportWriter.AppendImageSection(html, AppState.Database.Name, ResourceStrings.axg(576360092), logoimg)
-        ElseIf strWindowType = ResourceStrings.axg(576360100) Then
-            ReportWriter.AppendImageSection(html, AppState.Database.Name, ResourceStrings.axg(576360124), logoimg)
+        If strWindowType = ResourceStrings.GetText(576360068) Then
+            ReportWriter.AppendImageSection(html, AppState.Database.Name, ResourceStrings.GetText(576360092), logoimg)
+        ElseIf strWindowType = ResourceStrings.GetText(576360100) Then
+            ReportWriter.AppendImageSection(html, AppState.Database.Name, ResourceStrings.GetText(576360124), logoimg)
         End If
 
         'load the ListGrid in a variable HTML called "html"
@@ -285,19 +285,19 @@ Friend Class TaskListForm
         n = e.RowIndex
 
         'get the IDUID task or resource from the ID column
-        s = ListGrid.Item(ResourceStrings.axg(576358738), n).Value.ToString
+        s = ListGrid.Item(ResourceStrings.GetText(576358738), n).Value.ToString
 
         'remember the selected task or resource
-        If strWindowType = ResourceStrings.axg(576358671) Then
+        If strWindowType = ResourceStrings.GetText(576358671) Then
             strTaskUID = s
-        ElseIf strWindowType = ResourceStrings.axg(576358697) Then
+        ElseIf strWindowType = ResourceStrings.GetText(576358697) Then
             strResourceUID = s
         ElseIf strWindowType = String.Empty Then
             Exit Sub
         Else
             ' Search mode has no Up/Down, so the clicked ID is passed straight to the task form
             ' instead of being stored.
-            GanttHelpers.OpenOrActivateForm(ResourceStrings.axg(576356377), True, True, s)
+            GanttHelpers.OpenOrActivateForm(ResourceStrings.GetText(576356377), True, True, s)
         End If
     End Sub
 
@@ -318,17 +318,17 @@ Friend Class TaskListForm
         n = e.RowIndex
 
         'get the IDUID task or resource from the ID column
-        s = ListGrid.Item(ResourceStrings.axg(576358738), n).Value.ToString
+        s = ListGrid.Item(ResourceStrings.GetText(576358738), n).Value.ToString
 
         'edit the task or resource when the user double-clicks its line
-        If strWindowType = ResourceStrings.axg(576358671) Then
-            GanttHelpers.OpenOrActivateForm(ResourceStrings.axg(576356377), True, True, s)
-        ElseIf strWindowType = ResourceStrings.axg(576358697) Then
-            GanttHelpers.OpenOrActivateForm(ResourceStrings.axg(576360152), True, True, s)
+        If strWindowType = ResourceStrings.GetText(576358671) Then
+            GanttHelpers.OpenOrActivateForm(ResourceStrings.GetText(576356377), True, True, s)
+        ElseIf strWindowType = ResourceStrings.GetText(576358697) Then
+            GanttHelpers.OpenOrActivateForm(ResourceStrings.GetText(576360152), True, True, s)
         ElseIf strWindowType = String.Empty Then
             Exit Sub
         Else
-            GanttHelpers.OpenOrActivateForm(ResourceStrings.axg(576356377), True, True, s)
+            GanttHelpers.OpenOrActivateForm(ResourceStrings.GetText(576356377), True, True, s)
         End If
 
     End Sub
@@ -359,7 +359,7 @@ Friend Class TaskListForm
         If strTaskUID = String.Empty Then Exit Sub
 
         'This sub change the order of tasks
-        GanttHelpers.MoveTask(AppState.Database.Tasks, strTaskUID, ResourceStrings.axg(576356424))
+        GanttHelpers.MoveTask(AppState.Database.Tasks, strTaskUID, ResourceStrings.GetText(576356424))
 
         'sort the order
         AppState.Database.Tasks.Sort()
@@ -371,7 +371,7 @@ Friend Class TaskListForm
         For Each rowSelected In ListGrid.Rows
             ' The grid was just rebuilt, so the previous selection is gone. The moved task is
             ' found again by its ID text.
-            If CStr(rowSelected.Cells(ResourceStrings.axg(576358738)).Value) = strTaskUID Then
+            If CStr(rowSelected.Cells(ResourceStrings.GetText(576358738)).Value) = strTaskUID Then
                 rowSelected.Selected = True
                 Exit For
             End If
@@ -379,7 +379,7 @@ Friend Class TaskListForm
 
 
         'update the GANTT 
-        AppState.Database.Update(ResourceStrings.axg(576356386))
+        AppState.Database.Update(ResourceStrings.GetText(576356386))
     End Sub
 
     Private Sub DownButton_Click(sender As System.Object, e As System.EventArgs) Handles DownButton.Click
@@ -388,7 +388,7 @@ Friend Class TaskListForm
         If strTaskUID = String.Empty Then Exit Sub
 
         'This sub change the order of tasks
-        GanttHelpers.MoveTask(AppState.Database.Tasks, strTaskUID, ResourceStrings.axg(576356395))
+        GanttHelpers.MoveTask(AppState.Database.Tasks, strTaskUID, ResourceStrings.GetText(576356395))
 
         'sort the order
         AppState.Database.Tasks.Sort()
@@ -398,7 +398,7 @@ Friend Class TaskListForm
 
         'reset the selection
         For Each rowSelected In ListGrid.Rows
-            If CStr(rowSelected.Cells(ResourceStrings.axg(576358738)).Value) = strTaskUID Then
+            If CStr(rowSelected.Cells(ResourceStrings.GetText(576358738)).Value) = strTaskUID Then
                 rowSelected.Selected = True
                 Exit For
             End If
@@ -406,7 +406,7 @@ Friend Class TaskListForm
 
 
         'update the GANTT 
-        AppState.Database.Update(ResourceStrings.axg(576356386))
+        AppState.Database.Update(ResourceStrings.GetText(576356386))
     End Sub
 
     Private Sub CloseButton_Click(sender As System.Object, e As System.EventArgs) Handles CloseButton.Click

@@ -30,12 +30,12 @@ Partial Friend NotInheritable Class ToolWindowForm
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.Gainsboro
         Me.ClientSize = New System.Drawing.Size(672, 355)
-        Me.Font = New System.Drawing.Font(ResourceStrings.axg(576357274), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Font = New System.Drawing.Font(ResourceStrings.GetText(576357274), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.SizableToolWindow
-        Me.Name = ResourceStrings.axg(576368282)
+        Me.Name = ResourceStrings.GetText(576368282)
         Me.SizeGripStyle = System.Windows.Forms.SizeGripStyle.Show
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = ResourceStrings.axg(576361764)
+        Me.Text = ResourceStrings.GetText(576361764)
         Me.ResumeLayout(False)
 
     End Sub

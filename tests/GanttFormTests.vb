@@ -31,7 +31,7 @@ Public Class GanttFormTests
         Dim done As Integer = AppState.Database.Tasks.FindIndex(Function(t) t.Progress = 100)
         Dim bar As DataVisualization.Charting.DataPoint = Bars().Points(done)
         Assert.Equal(bar.YValues(1), chart.Series(1).Points(done).YValues(1), 6)
-        Assert.Equal("100" & ResourceStrings.axg(576356596), bar.Label)
+        Assert.Equal("100" & ResourceStrings.GetText(576356596), bar.Label)
         Assert.Equal(Date.Today.ToOADate(), chart.ChartAreas(0).AxisY.StripLines(0).IntervalOffset)
     End Sub
 

@@ -11,7 +11,7 @@ Public Class TaskListFormTests
     End Sub
 
     Private Function IdColumn() As String
-        Return ResourceStrings.axg(576358738)
+        Return ResourceStrings.GetText(576358738)
     End Function
 
     <Fact>
@@ -61,7 +61,7 @@ Public Class TaskListFormTests
         Assert.Equal(9, FindForm(Of TaskListForm)().ListGrid.Rows.Count)
         ClickMenu("Windows", "Resources")
         Dim list As TaskListForm = FindForm(Of TaskListForm)()
-        Assert.Equal({"Commercial", "Programmer"}, list.ListGrid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(ResourceStrings.axg(576358761)).Value))
+        Assert.Equal({"Commercial", "Programmer"}, list.ListGrid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(ResourceStrings.GetText(576358761)).Value))
         ClickMenu("Windows", "Resources")
         Assert.Same(list, FindForm(Of TaskListForm)())
 
@@ -69,7 +69,7 @@ Public Class TaskListFormTests
         searchBox.Text = "task 1"
         Raise(searchBox.TextBox, "OnKeyDown", New KeyEventArgs(Keys.Enter))
         list = FindForm(Of TaskListForm)()
-        Assert.Equal("Task 1", list.ListGrid.Rows.Cast(Of DataGridViewRow)().Single().Cells(ResourceStrings.axg(576358445)).Value)
+        Assert.Equal("Task 1", list.ListGrid.Rows.Cast(Of DataGridViewRow)().Single().Cells(ResourceStrings.GetText(576358445)).Value)
         Assert.Single(Application.OpenForms.OfType(Of TaskListForm)())
     End Sub
 
