@@ -35,51 +35,51 @@ Friend Module GanttHelpers
             ' FORM_NAME must be one of these constants; any other value leaves ITEM as Nothing
             ' when Show is reached.
             Select Case FORM_NAME
-                Case GLOBAL_DEFS.FORMS.PROJECT
+                Case GLOBAL_DEFS.FORMS.ABOUT
                     ITEM = New AboutForm2
 
-                Case GLOBAL_DEFS.FORMS.TASK
+                Case GLOBAL_DEFS.FORMS.LOGO
                     ITEM = New LogoSettingsForm
 
-                Case GLOBAL_DEFS.FORMS.LINK
+                Case GLOBAL_DEFS.FORMS.DATABASE
                     ITEM = New DatabaseForm
 
-                Case GLOBAL_DEFS.FORMS.PROGRESS
+                Case GLOBAL_DEFS.FORMS.DASHBOARD
                     ITEM = New DashboardForm
 
-                Case GLOBAL_DEFS.FORMS.EDITTHEME
+                Case GLOBAL_DEFS.FORMS.GANTT
                     ITEM = New GanttForm
 
-                Case GLOBAL_DEFS.FORMS.RESOURCES
+                Case GLOBAL_DEFS.FORMS.RESOURCECHART
                     ITEM = New ResourceChartForm
 
 
-                Case GLOBAL_DEFS.FORMS.CHART
+                Case GLOBAL_DEFS.FORMS.TASKLIST
                     ITEM = New TaskListForm
                     ' Tag carries the project path to the forms that need one.
                     ITEM.Tag = PARTICULAR_PROJECT_PATH
 
-                Case GLOBAL_DEFS.FORMS.MINICHART
+                Case GLOBAL_DEFS.FORMS.RESOURCEEDITOR
                     ITEM = New ResourceEditor
                     ITEM.Tag = PARTICULAR_PROJECT_PATH
 
-                Case GLOBAL_DEFS.FORMS.WORKINGTABLE
+                Case GLOBAL_DEFS.FORMS.VIEW09
                     ITEM = New ViewForm09
 
-                Case GLOBAL_DEFS.FORMS.LANGUAGES
+                Case GLOBAL_DEFS.FORMS.TASKEDITOR
                     ITEM = New TaskEditForm
                     ITEM.Tag = PARTICULAR_PROJECT_PATH
 
-                Case GLOBAL_DEFS.FORMS.THEMES
+                Case GLOBAL_DEFS.FORMS.NOTES
                     ITEM = New NotesForm
 
-                Case GLOBAL_DEFS.FORMS.WAITING
+                Case GLOBAL_DEFS.FORMS.VIEW12
                     ITEM = New ViewForm12
 
-                Case GLOBAL_DEFS.FORMS.TASKCOMMAND
+                Case GLOBAL_DEFS.FORMS.TOOLWINDOW
                     ITEM = New ToolWindowForm
 
-                Case GLOBAL_DEFS.FORMS.TASKGAP
+                Case GLOBAL_DEFS.FORMS.REPORT
                     ITEM = New DetailForm
 
             End Select
@@ -140,26 +140,26 @@ Friend Module GanttHelpers
 
         ' UC goes up by one before each later task, so each sample carries its own number in both
         ' the constructor and the subject suffix.
-        AppState.Database.Tasks.Add(New clsTASK(UC, LANGUAGES.LANGUAGE_ITEM("LANGUAGE_SUBJECT") + UC.ToString, System.DateTime.Today.ToShortDateString, 5, Color.Red, STANDARD_TASK_PREDECESSOR_ID, False, 0, LANGUAGES.LANGUAGE_ITEM("RESOURCE_COMMERCIAL")))
+        AppState.Database.Tasks.Add(New clsTASK(UC, LANGUAGES.LANGUAGE_ITEM("LANGUAGE_SUBJECT") + UC.ToString, System.DateTime.Today.ToShortDateString, 5, Color.Red, STANDARD_TASK_TYPE, False, 0, LANGUAGES.LANGUAGE_ITEM("RESOURCE_COMMERCIAL")))
         UC += 1
-        AppState.Database.Tasks.Add(New clsTASK(UC, LANGUAGES.LANGUAGE_ITEM("LANGUAGE_SUBJECT") + UC.ToString, System.DateTime.Today.AddDays(3).ToShortDateString, 8, Color.Red, STANDARD_TASK_PREDECESSOR_ID, False, 25, LANGUAGES.LANGUAGE_ITEM("RESOURCE_COMMERCIAL")))
+        AppState.Database.Tasks.Add(New clsTASK(UC, LANGUAGES.LANGUAGE_ITEM("LANGUAGE_SUBJECT") + UC.ToString, System.DateTime.Today.AddDays(3).ToShortDateString, 8, Color.Red, STANDARD_TASK_TYPE, False, 25, LANGUAGES.LANGUAGE_ITEM("RESOURCE_COMMERCIAL")))
         UC += 1
-        AppState.Database.Tasks.Add(New clsTASK(UC, LANGUAGES.LANGUAGE_ITEM("LANGUAGE_SUBJECT") + UC.ToString, System.DateTime.Today.AddDays(7).ToShortDateString, 6, Color.Red, STANDARD_TASK_PREDECESSOR_ID, False, 50, String.Empty))
+        AppState.Database.Tasks.Add(New clsTASK(UC, LANGUAGES.LANGUAGE_ITEM("LANGUAGE_SUBJECT") + UC.ToString, System.DateTime.Today.AddDays(7).ToShortDateString, 6, Color.Red, STANDARD_TASK_TYPE, False, 50, String.Empty))
         UC += 1
-        AppState.Database.Tasks.Add(New clsTASK(UC, LANGUAGES.LANGUAGE_ITEM("LANGUAGE_SUBJECT") + UC.ToString, System.DateTime.Today.AddDays(5).ToShortDateString, 3, Color.Red, STANDARD_TASK_PREDECESSOR_ID, False, 75, LANGUAGES.LANGUAGE_ITEM("RESOURCE_COMMERCIAL")))
+        AppState.Database.Tasks.Add(New clsTASK(UC, LANGUAGES.LANGUAGE_ITEM("LANGUAGE_SUBJECT") + UC.ToString, System.DateTime.Today.AddDays(5).ToShortDateString, 3, Color.Red, STANDARD_TASK_TYPE, False, 75, LANGUAGES.LANGUAGE_ITEM("RESOURCE_COMMERCIAL")))
         UC += 1
-        AppState.Database.Tasks.Add(New clsTASK(UC, LANGUAGES.LANGUAGE_ITEM("LANGUAGE_SUBJECT") + UC.ToString, System.DateTime.Today.AddDays(20).ToShortDateString, 10, Color.Blue, STANDARD_TASK_PREDECESSOR_ID, False, 100, LANGUAGES.LANGUAGE_ITEM("RESOURCE_PROGRAMMER")))
+        AppState.Database.Tasks.Add(New clsTASK(UC, LANGUAGES.LANGUAGE_ITEM("LANGUAGE_SUBJECT") + UC.ToString, System.DateTime.Today.AddDays(20).ToShortDateString, 10, Color.Blue, STANDARD_TASK_TYPE, False, 100, LANGUAGES.LANGUAGE_ITEM("RESOURCE_PROGRAMMER")))
         UC += 1
-        AppState.Database.Tasks.Add(New clsTASK(UC, LANGUAGES.LANGUAGE_ITEM("LANGUAGE_SUBJECT") + UC.ToString, System.DateTime.Today.AddDays(8).ToShortDateString, 15, Color.Green, STANDARD_TASK_PREDECESSOR_ID, False, 50, String.Empty))
+        AppState.Database.Tasks.Add(New clsTASK(UC, LANGUAGES.LANGUAGE_ITEM("LANGUAGE_SUBJECT") + UC.ToString, System.DateTime.Today.AddDays(8).ToShortDateString, 15, Color.Green, STANDARD_TASK_TYPE, False, 50, String.Empty))
 
         UC += 1
-        AppState.Database.Tasks.Add(New clsTASK(UC, LANGUAGES.LANGUAGE_ITEM("LANGUAGE_SUBJECT") + UC.ToString, System.DateTime.Today.AddDays(-10).ToShortDateString, 12, Color.Yellow, STANDARD_TASK_PREDECESSOR_ID, False, 50, String.Empty))
+        AppState.Database.Tasks.Add(New clsTASK(UC, LANGUAGES.LANGUAGE_ITEM("LANGUAGE_SUBJECT") + UC.ToString, System.DateTime.Today.AddDays(-10).ToShortDateString, 12, Color.Yellow, STANDARD_TASK_TYPE, False, 50, String.Empty))
 
         UC += 1
-        AppState.Database.Tasks.Add(New clsTASK(UC, LANGUAGES.LANGUAGE_ITEM("LANGUAGE_SUBJECT") + UC.ToString, System.DateTime.Today.AddDays(12).ToShortDateString, 1, Color.Yellow, STANDARD_TASK_PREDECESSOR_ID, True, 50, LANGUAGES.LANGUAGE_ITEM("RESOURCE_COMMERCIAL")))
+        AppState.Database.Tasks.Add(New clsTASK(UC, LANGUAGES.LANGUAGE_ITEM("LANGUAGE_SUBJECT") + UC.ToString, System.DateTime.Today.AddDays(12).ToShortDateString, 1, Color.Yellow, STANDARD_TASK_TYPE, True, 50, LANGUAGES.LANGUAGE_ITEM("RESOURCE_COMMERCIAL")))
 
         UC += 1
-        AppState.Database.Tasks.Add(New clsTASK(UC, LANGUAGES.LANGUAGE_ITEM("LANGUAGE_SUBJECT") + UC.ToString, System.DateTime.Today.AddDays(2).ToShortDateString, 24, Color.Brown, STANDARD_TASK_PREDECESSOR_ID, False, 25, LANGUAGES.LANGUAGE_ITEM("RESOURCE_PROGRAMMER")))
+        AppState.Database.Tasks.Add(New clsTASK(UC, LANGUAGES.LANGUAGE_ITEM("LANGUAGE_SUBJECT") + UC.ToString, System.DateTime.Today.AddDays(2).ToShortDateString, 24, Color.Brown, STANDARD_TASK_TYPE, False, 25, LANGUAGES.LANGUAGE_ITEM("RESOURCE_PROGRAMMER")))
 #End Region
     End Sub
 

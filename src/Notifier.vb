@@ -17,21 +17,21 @@ Friend NotInheritable Class Notifier
         fileMenu.DropDownItems.Add("Exit", Nothing, Sub() Me.Close())
 
         Dim windowsMenu As New ToolStripMenuItem("Windows")
-        AddWindowItem(windowsMenu, "Gantt chart", GLOBAL_DEFS.FORMS.EDITTHEME, String.Empty)
-        AddWindowItem(windowsMenu, "Tasks", GLOBAL_DEFS.FORMS.CHART, ResourceStrings.GetText(576358671))
-        AddWindowItem(windowsMenu, "Resources", GLOBAL_DEFS.FORMS.CHART, ResourceStrings.GetText(576358697))
-        AddWindowItem(windowsMenu, "New task", GLOBAL_DEFS.FORMS.LANGUAGES, String.Empty)
-        AddWindowItem(windowsMenu, "New resource", GLOBAL_DEFS.FORMS.MINICHART, String.Empty)
-        AddWindowItem(windowsMenu, "Resource chart", GLOBAL_DEFS.FORMS.RESOURCES, String.Empty)
-        AddWindowItem(windowsMenu, "Dashboard", GLOBAL_DEFS.FORMS.PROGRESS, String.Empty)
-        AddWindowItem(windowsMenu, "Notes", GLOBAL_DEFS.FORMS.THEMES, String.Empty)
-        AddWindowItem(windowsMenu, "Logo", GLOBAL_DEFS.FORMS.TASK, String.Empty)
-        AddWindowItem(windowsMenu, "Tool window", GLOBAL_DEFS.FORMS.TASKCOMMAND, String.Empty)
-        AddWindowItem(windowsMenu, "Database", GLOBAL_DEFS.FORMS.LINK, String.Empty)
-        AddWindowItem(windowsMenu, "View 09", GLOBAL_DEFS.FORMS.WORKINGTABLE, String.Empty)
-        AddWindowItem(windowsMenu, "View 12", GLOBAL_DEFS.FORMS.WAITING, String.Empty)
-        AddWindowItem(windowsMenu, "Report", GLOBAL_DEFS.FORMS.TASKGAP, String.Empty)
-        AddWindowItem(windowsMenu, "About", GLOBAL_DEFS.FORMS.PROJECT, String.Empty)
+        AddWindowItem(windowsMenu, "Gantt chart", GLOBAL_DEFS.FORMS.GANTT, String.Empty)
+        AddWindowItem(windowsMenu, "Tasks", GLOBAL_DEFS.FORMS.TASKLIST, ResourceStrings.GetText(576358671))
+        AddWindowItem(windowsMenu, "Resources", GLOBAL_DEFS.FORMS.TASKLIST, ResourceStrings.GetText(576358697))
+        AddWindowItem(windowsMenu, "New task", GLOBAL_DEFS.FORMS.TASKEDITOR, String.Empty)
+        AddWindowItem(windowsMenu, "New resource", GLOBAL_DEFS.FORMS.RESOURCEEDITOR, String.Empty)
+        AddWindowItem(windowsMenu, "Resource chart", GLOBAL_DEFS.FORMS.RESOURCECHART, String.Empty)
+        AddWindowItem(windowsMenu, "Dashboard", GLOBAL_DEFS.FORMS.DASHBOARD, String.Empty)
+        AddWindowItem(windowsMenu, "Notes", GLOBAL_DEFS.FORMS.NOTES, String.Empty)
+        AddWindowItem(windowsMenu, "Logo", GLOBAL_DEFS.FORMS.LOGO, String.Empty)
+        AddWindowItem(windowsMenu, "Tool window", GLOBAL_DEFS.FORMS.TOOLWINDOW, String.Empty)
+        AddWindowItem(windowsMenu, "Database", GLOBAL_DEFS.FORMS.DATABASE, String.Empty)
+        AddWindowItem(windowsMenu, "View 09", GLOBAL_DEFS.FORMS.VIEW09, String.Empty)
+        AddWindowItem(windowsMenu, "View 12", GLOBAL_DEFS.FORMS.VIEW12, String.Empty)
+        AddWindowItem(windowsMenu, "Report", GLOBAL_DEFS.FORMS.REPORT, String.Empty)
+        AddWindowItem(windowsMenu, "About", GLOBAL_DEFS.FORMS.ABOUT, String.Empty)
 
         ' Enter in the search box lists the tasks whose subject holds its text. Mono sizes an empty
         ' box to no width at all, so it gets a minimum one.
@@ -58,7 +58,7 @@ Friend NotInheritable Class Notifier
     ''' </summary>
     Private Sub OpenWindow(ByVal formName As String, ByVal tag As String)
         For Each child As Form In Me.MdiChildren
-            If child.Name = GLOBAL_DEFS.FORMS.CHART AndAlso formName = GLOBAL_DEFS.FORMS.CHART AndAlso Not tag.Equals(child.Tag) Then child.Close()
+            If child.Name = GLOBAL_DEFS.FORMS.TASKLIST AndAlso formName = GLOBAL_DEFS.FORMS.TASKLIST AndAlso Not tag.Equals(child.Tag) Then child.Close()
         Next
         GanttHelpers.OpenOrActivateForm(formName, True, True, tag)
     End Sub
@@ -126,7 +126,7 @@ Friend NotInheritable Class Notifier
 
     Private Sub Search(sender As Object, e As KeyEventArgs)
         If e.KeyCode = Keys.Enter AndAlso SearchBox.Text <> String.Empty Then
-            OpenWindow(GLOBAL_DEFS.FORMS.CHART, SearchBox.Text)
+            OpenWindow(GLOBAL_DEFS.FORMS.TASKLIST, SearchBox.Text)
         End If
     End Sub
 

@@ -47,7 +47,7 @@ Public Class ResourceTests
     Public Sub Editing_keeps_the_resource_and_Delete_empties_its_tasks()
         ClickMenu("File", "Sample tasks")
         Dim commercial As clsRESOURCE = AppState.Database.Resources(0)
-        GanttHelpers.OpenOrActivateForm(GLOBAL_DEFS.FORMS.MINICHART, True, True, commercial.ID)
+        GanttHelpers.OpenOrActivateForm(GLOBAL_DEFS.FORMS.RESOURCEEDITOR, True, True, commercial.ID)
         Dim editor As ResourceEditor = FindForm(Of ResourceEditor)()
         Assert.Equal(commercial.UnitCost.ToString(), editor.CostBox.Text)
         editor.CostBox.Text = "90"
@@ -56,7 +56,7 @@ Public Class ResourceTests
         Assert.Equal(commercial.ID, AppState.Database.Resources(0).ID)
 
         Dim edited As clsRESOURCE = AppState.Database.Resources(0)
-        GanttHelpers.OpenOrActivateForm(GLOBAL_DEFS.FORMS.MINICHART, True, True, edited.ID)
+        GanttHelpers.OpenOrActivateForm(GLOBAL_DEFS.FORMS.RESOURCEEDITOR, True, True, edited.ID)
         Assert.True(AnswerMessageBox("Yes", Sub() FindForm(Of ResourceEditor)().DeleteButton.PerformClick()))
         Assert.Equal(1, AppState.Database.Resources.Count)
         Assert.Equal(4, AppState.Database.Tasks.Where(Function(t) t.Resource = "<empty>").Count())

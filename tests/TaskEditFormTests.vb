@@ -102,7 +102,7 @@ Public Class TaskEditFormTests
     Public Sub Editing_keeps_the_order_and_Delete_removes_the_task()
         ClickMenu("File", "Sample tasks")
         Dim target As clsTASK = AppState.Database.Tasks(3)
-        GanttHelpers.OpenOrActivateForm(GLOBAL_DEFS.FORMS.LANGUAGES, True, True, target.ID)
+        GanttHelpers.OpenOrActivateForm(GLOBAL_DEFS.FORMS.TASKEDITOR, True, True, target.ID)
         Dim editor As TaskEditForm = FindForm(Of TaskEditForm)()
         Assert.Equal(target.Subject, editor.SubjectBox.Text)
         Assert.True(editor.DeleteButton.Visible)
@@ -112,7 +112,7 @@ Public Class TaskEditFormTests
         Assert.Equal(3, AppState.Database.Tasks(3).Order)
 
         Dim id As String = AppState.Database.Tasks(3).ID
-        GanttHelpers.OpenOrActivateForm(GLOBAL_DEFS.FORMS.LANGUAGES, True, True, id)
+        GanttHelpers.OpenOrActivateForm(GLOBAL_DEFS.FORMS.TASKEDITOR, True, True, id)
         Assert.True(AnswerMessageBox("Yes", Sub() FindForm(Of TaskEditForm)().DeleteButton.PerformClick()))
         Assert.Equal(8, AppState.Database.Tasks.Count)
         Assert.DoesNotContain(AppState.Database.Tasks, Function(t) t.ID = id)
