@@ -10,7 +10,7 @@ Friend Module AppState
     Public UserName As String = String.Empty
     Public ProfileName As String = String.Empty
     Public ConnectionText As String = String.Empty
-    Public LogPath As String = String.Empty
+    Public SettingsPath As String = String.Empty
     Public TemplatePath As String = String.Empty
     Public ExportPath As String = String.Empty
     Public ImportPath As String = String.Empty
@@ -23,19 +23,19 @@ Friend Module AppState
     Public Config As New clsCLASSES.clsCONFIG
 
     ''' <summary>The splash window.</summary>
-    Public Session As AboutForm
+    Public SplashForm As AboutForm
     ''' <summary>The main window, parent of every MDI child.</summary>
-    Public Alerts As Notifier
+    Public MainForm As Notifier
 
     Public BackgroundColor As Color = Color.Gainsboro
     ''' <summary>The colour of the next new task.</summary>
-    Public AccentColor As Color = Color.DodgerBlue
+    Public NewTaskColor As Color = Color.DodgerBlue
     ''' <summary>The colour of the next new resource.</summary>
-    Public ProgressColor As Color = Color.FromArgb(0, 148, 255)
+    Public NewResourceColor As Color = Color.FromArgb(0, 148, 255)
 
     ''' <summary>The recent files, oldest first.</summary>
-    Public PendingItems As New Queue(Of String)
+    Public RecentFiles As New Queue(Of String)
     ''' <summary>How many recent files are kept.</summary>
-    Public MaxAttempts As Integer = 5
+    Public MaxRecentFiles As Integer = 5
 
 End Module

@@ -36,7 +36,7 @@ Friend Module GLOBAL_DEFS
         Public Const PROJECT_MONITORORDER As String = "PROJECT_MONITORORDER"
         Public Const TASK_MONITORORDER As String = "TASK_MONITORORDER"
         Public Const LINK_MONITORORDER As String = "LINK_MONITORORDER"
-        ''' <summary>Appended to AppState.LogPath, which ends without a separator.</summary>
+        ''' <summary>Appended to AppState.SettingsPath, which ends without a separator.</summary>
         Public Const RECENT_MENU_FILE_NAME As String = "/recent.txt"
     End Class
 

@@ -85,8 +85,8 @@ Friend Module GanttHelpers
             End Select
 
             If ISMDI = True Then
-                ' MDI children are parented to AppState.Alerts.
-                ITEM.MdiParent = AppState.Alerts
+                ' MDI children are parented to AppState.MainForm.
+                ITEM.MdiParent = AppState.MainForm
             End If
 
             ITEM.Show()
@@ -401,15 +401,15 @@ Friend Module GanttHelpers
     Public Sub LoadRecentFileList()
         Dim FILELINE As String = Nothing
 
-        AppState.PendingItems.Clear()
+        AppState.RecentFiles.Clear()
 
         Try
             ' If the file is missing or unreadable, the exception is swallowed and the queue stays
             ' empty.
-            With New IO.StreamReader(AppState.LogPath & GLOBAL_DEFS.SYSTEM_SETTING_ITEM_NAME.RECENT_MENU_FILE_NAME)
+            With New IO.StreamReader(AppState.SettingsPath & GLOBAL_DEFS.SYSTEM_SETTING_ITEM_NAME.RECENT_MENU_FILE_NAME)
                 FILELINE = .ReadLine
                 While FILELINE IsNot Nothing
-                    AppState.PendingItems.Enqueue(FILELINE)
+                    AppState.RecentFiles.Enqueue(FILELINE)
                     FILELINE = .ReadLine
                 End While
                 .Close()
@@ -431,18 +431,18 @@ Friend Module GanttHelpers
 
 
         '' AGGIUNGE L'ITEM
-        If AppState.PendingItems.Contains(ITEM_TO_QUEUE) = False Then
-            AppState.PendingItems.Enqueue(ITEM_TO_QUEUE)
+        If AppState.RecentFiles.Contains(ITEM_TO_QUEUE) = False Then
+            AppState.RecentFiles.Enqueue(ITEM_TO_QUEUE)
         End If
 
         '' RIMUOVE IL PRIMO ITEM FINCHE' LA CODA NON RIENTRA NEI LIMITI PREVISTI
-        While AppState.PendingItems.Count > AppState.MaxAttempts
-            AppState.PendingItems.Dequeue()
+        While AppState.RecentFiles.Count > AppState.MaxRecentFiles
+            AppState.RecentFiles.Dequeue()
         End While
 
 
-        With New IO.StreamWriter(AppState.LogPath & GLOBAL_DEFS.SYSTEM_SETTING_ITEM_NAME.RECENT_MENU_FILE_NAME)
-            For Each RECENT As String In AppState.PendingItems
+        With New IO.StreamWriter(AppState.SettingsPath & GLOBAL_DEFS.SYSTEM_SETTING_ITEM_NAME.RECENT_MENU_FILE_NAME)
+            For Each RECENT As String In AppState.RecentFiles
                 FILELINE = RECENT
                 .WriteLine(FILELINE)
             Next

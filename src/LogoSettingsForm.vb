@@ -137,7 +137,7 @@ Class LogoSettingsForm
         ' Store Logo into setting..
         Call GetPictureBox()
 
-        msg = AppState.LogPath & My.Resources.r_055
+        msg = AppState.SettingsPath & My.Resources.r_055
 
         ' Write the 'settings' file
         GanttHelpers.SaveConfig(msg, AppState.Config)

@@ -65,19 +65,19 @@ Friend NotInheritable Class Notifier
 
     Private Sub Notifier_Load(sender As Object, e As EventArgs) Handles Me.Load
         Me.Icon = Resources2.GetIcon2()
-        Dim settingsFile As String = AppState.LogPath & My.Resources.r_055
+        Dim settingsFile As String = AppState.SettingsPath & My.Resources.r_055
         If IO.File.Exists(settingsFile) Then GanttHelpers.LoadConfig(settingsFile, AppState.Config)
         GanttHelpers.LoadRecentFileList()
         FillRecentMenu()
     End Sub
 
     Private Sub Notifier_Shown(sender As Object, e As EventArgs) Handles Me.Shown
-        AppState.Session.Close()
+        AppState.SplashForm.Close()
     End Sub
 
     Private Sub FillRecentMenu()
         RecentMenu.DropDownItems.Clear()
-        For Each recentFile As String In AppState.PendingItems
+        For Each recentFile As String In AppState.RecentFiles
             RecentMenu.DropDownItems.Add(recentFile, Nothing, Sub() OpenFile(recentFile))
         Next
     End Sub

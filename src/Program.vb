@@ -11,7 +11,7 @@ Friend NotInheritable Class Program
         AppState.UserName = AppState.FilePath & ResourceStrings.GetString(576366871)
         AppState.ProfileName = AppState.FilePath & ResourceStrings.GetString(576366886)
         AppState.ConnectionText = AppState.FilePath & ResourceStrings.GetString(576366903)
-        AppState.LogPath = AppState.FilePath & ResourceStrings.GetString(576366915)
+        AppState.SettingsPath = AppState.FilePath & ResourceStrings.GetString(576366915)
         AppState.TemplatePath = AppState.FilePath & ResourceStrings.GetString(576366943)
         AppState.ExportPath = AppState.FilePath & ResourceStrings.GetString(576366952)
         AppState.ImportPath = AppState.FilePath & ResourceStrings.GetString(576366969)
@@ -23,7 +23,7 @@ Friend NotInheritable Class Program
         GanttHelpers.EnsureDirectory(AppState.UserName)
         GanttHelpers.EnsureDirectory(AppState.ProfileName)
         GanttHelpers.EnsureDirectory(AppState.ConnectionText)
-        GanttHelpers.EnsureDirectory(AppState.LogPath)
+        GanttHelpers.EnsureDirectory(AppState.SettingsPath)
         GanttHelpers.EnsureDirectory(AppState.TemplatePath)
         GanttHelpers.EnsureDirectory(AppState.ExportPath)
         GanttHelpers.EnsureDirectory(AppState.ImportPath)
@@ -55,15 +55,15 @@ Friend NotInheritable Class Program
         ' so forms use it from the start.
         Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.CreateSpecificCulture(ResourceStrings.GetString(576366762))
         Thread.CurrentThread.CurrentUICulture = Globalization.CultureInfo.CreateSpecificCulture(ResourceStrings.GetString(576366762))
-        AppState.Session = New AboutForm()
-        AppState.Session.StartPosition = FormStartPosition.CenterScreen
-        AppState.Session.Show()
+        AppState.SplashForm = New AboutForm()
+        AppState.SplashForm.StartPosition = FormStartPosition.CenterScreen
+        AppState.SplashForm.Show()
         ' Show is non-modal, so this pumps messages once to let the opening window paint before
         ' Notifier is built and Run blocks.
         Application.DoEvents()
-        AppState.Alerts = New Notifier()
+        AppState.MainForm = New Notifier()
         ' Run returns only when this window closes, and then Cleanup and the return of 0 follow.
-        Application.Run(AppState.Alerts)
+        Application.Run(AppState.MainForm)
         ' Cleanup is reached only on a normal return from Run, not when the process ends another
         ' way.
         Cleanup()

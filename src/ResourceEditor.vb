@@ -23,7 +23,7 @@ Public Class ResourceEditor
     Private Sub LOAD_DEFAULT()
         CostBox.Text = ""
         ' A new resource starts with the colour of the last one saved.
-        ColorPanel.BackColor = AppState.ProgressColor
+        ColorPanel.BackColor = AppState.NewResourceColor
     End Sub
 
     ''' <summary>
@@ -70,7 +70,7 @@ Public Class ResourceEditor
         End If
 
         'Cambiamos la variable global
-        AppState.ProgressColor = RESOUCE.ResourceColor
+        AppState.NewResourceColor = RESOUCE.ResourceColor
 
         Me.Close()
 

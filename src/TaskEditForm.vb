@@ -19,7 +19,7 @@ Friend Class TaskEditForm
         ProgressValueLabel.Text = ProgressBar.Value.ToString & "%"
         DurationBox.Text = "1"
 
-        ColorPanel.BackColor = AppState.AccentColor
+        ColorPanel.BackColor = AppState.NewTaskColor
     End Sub
     Private Sub SAVE_TASK()
         Dim ID As Integer = 0
@@ -204,7 +204,7 @@ Friend Class TaskEditForm
         ' The colour of a non-milestone task becomes the default that LOAD_RESOURCE gives the next
         ' new task.
         If MilestoneCheck.Checked = False Then
-            AppState.AccentColor = ColorPanel.BackColor
+            AppState.NewTaskColor = ColorPanel.BackColor
         End If
         Me.Close()
     End Sub

@@ -10,7 +10,7 @@ Public Class ProjectFileTests
     End Sub
 
     Private Function ProjectFile(ByVal name As String) As String
-        Return IO.Path.Combine(AppState.LogPath, name)
+        Return IO.Path.Combine(AppState.SettingsPath, name)
     End Function
 
     <Fact>
@@ -33,7 +33,7 @@ Public Class ProjectFileTests
         Assert.Equal("Grüße <&>", AppState.Database.Note)
         Assert.Equal(Color.FromArgb(18, 52, 86).ToArgb(), AppState.Database.Tasks(0).TaskColor.ToArgb())
         Assert.Equal(132.65D, AppState.Database.Resources(1).UnitCost)
-        Assert.Equal({file}, AppState.PendingItems.ToArray())
+        Assert.Equal({file}, AppState.RecentFiles.ToArray())
 
         ClickMenu("File", "New")
         ChooseFile(file, "Open", Sub() ClickMenu("File", "Open..."))
@@ -42,13 +42,13 @@ Public Class ProjectFileTests
 
     <Fact>
     Public Sub The_recent_files_keep_the_newest_without_repeats()
-        For i As Integer = 1 To AppState.MaxAttempts + 2
+        For i As Integer = 1 To AppState.MaxRecentFiles + 2
             GanttHelpers.SaveRecentFileList(ProjectFile(i & ".xml"))
         Next
         GanttHelpers.SaveRecentFileList(ProjectFile("4.xml"))
         GanttHelpers.LoadRecentFileList()
-        Dim expected As IEnumerable(Of String) = Enumerable.Range(3, AppState.MaxAttempts).Select(Function(i) ProjectFile(i & ".xml"))
-        Assert.Equal(expected, AppState.PendingItems.ToArray())
+        Dim expected As IEnumerable(Of String) = Enumerable.Range(3, AppState.MaxRecentFiles).Select(Function(i) ProjectFile(i & ".xml"))
+        Assert.Equal(expected, AppState.RecentFiles.ToArray())
     End Sub
 
     <Fact>

@@ -27,7 +27,7 @@ Public Class ResourceTests
         Assert.Equal("Tester", added.Name)
         Assert.Equal(12.5D, added.UnitCost)
         Assert.Equal("nights only", added.Note)
-        Assert.Equal(Color.Teal, AppState.ProgressColor)
+        Assert.Equal(Color.Teal, AppState.NewResourceColor)
         Assert.True(editor.IsDisposed)
     End Sub
 

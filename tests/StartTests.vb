@@ -9,17 +9,17 @@ Public Class StartTests
     Public Sub Main_shows_the_splash_then_the_main_window_and_errors_in_a_message_box()
         CloseAll()
         AppState.Database.Tasks.Add(New clsTASK())
-        AppState.Alerts = Nothing
+        AppState.MainForm = Nothing
         Dim splashClosed, mdi, errorShown As Boolean
         Dim poll As New Timer With {.Interval = 100}
         AddHandler poll.Tick,
             Sub(sender, e)
-                If AppState.Alerts Is Nothing OrElse Not AppState.Alerts.Visible Then Return
+                If AppState.MainForm Is Nothing OrElse Not AppState.MainForm.Visible Then Return
                 poll.Stop()
-                mdi = AppState.Alerts.IsMdiContainer
-                splashClosed = AppState.Session.IsDisposed
+                mdi = AppState.MainForm.IsMdiContainer
+                splashClosed = AppState.SplashForm.IsDisposed
                 errorShown = AnswerMessageBox("OK", Sub() Application.OnThreadException(New InvalidOperationException("broken")))
-                AppState.Alerts.Close()
+                AppState.MainForm.Close()
             End Sub
         poll.Start()
         Assert.Equal(0, Program.Main(New String() {}))
@@ -27,7 +27,7 @@ Public Class StartTests
         Assert.True(mdi)
         Assert.True(errorShown)
         Assert.Empty(AppState.Database.Tasks)
-        Assert.Equal(Application.StartupPath, AppState.LogPath)
+        Assert.Equal(Application.StartupPath, AppState.SettingsPath)
         Assert.Equal(Globalization.CultureInfo.InvariantCulture.Name, Threading.Thread.CurrentThread.CurrentCulture.Name)
     End Sub
 

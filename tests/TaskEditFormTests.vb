@@ -33,7 +33,7 @@ Public Class TaskEditFormTests
         Assert.Equal(9, added.Order)
         Assert.Equal(New Date(2026, 3, 6).ToShortDateString(), added.EndDate)
         Assert.Equal(Color.Orange.ToArgb(), added.TaskColor.ToArgb())
-        Assert.Equal(Color.Orange, AppState.AccentColor)
+        Assert.Equal(Color.Orange, AppState.NewTaskColor)
         Assert.Equal(1, changes)
         Assert.True(editor.IsDisposed)
     End Sub
@@ -52,7 +52,7 @@ Public Class TaskEditFormTests
 
     <Fact>
     Public Sub A_milestone_lasts_one_day_and_leaves_the_next_colour_alone()
-        Dim before As Color = AppState.AccentColor
+        Dim before As Color = AppState.NewTaskColor
         Dim editor As TaskEditForm = NewTaskEditor()
         editor.DurationBox.Text = "7"
         editor.MilestoneCheck.Checked = True
@@ -62,7 +62,7 @@ Public Class TaskEditFormTests
         editor.ColorPanel.BackColor = Color.Purple
         editor.OkButton.PerformClick()
         Assert.True(AppState.Database.Tasks.Single().IsMilestone)
-        Assert.Equal(before, AppState.AccentColor)
+        Assert.Equal(before, AppState.NewTaskColor)
     End Sub
 
     <Fact>

@@ -44,7 +44,7 @@ Public Class TaskListFormTests
     <Fact>
     Public Sub Search_mode_lists_the_matching_subjects_and_a_click_opens_the_task()
         AppState.Database.Tasks(4).Subject = "Write the manual"
-        Dim searchBox As ToolStripTextBox = AppState.Alerts.MainMenuStrip.Items.OfType(Of ToolStripTextBox)().Single()
+        Dim searchBox As ToolStripTextBox = AppState.MainForm.MainMenuStrip.Items.OfType(Of ToolStripTextBox)().Single()
         searchBox.Text = "Manual"
         Raise(searchBox.TextBox, "OnKeyDown", New KeyEventArgs(Keys.Enter))
         Dim list As TaskListForm = FindForm(Of TaskListForm)()
@@ -56,7 +56,7 @@ Public Class TaskListFormTests
 
     <Fact>
     Public Sub The_menu_and_the_search_box_reopen_an_open_list_in_their_own_mode()
-        Dim searchBox As ToolStripTextBox = AppState.Alerts.MainMenuStrip.Items.OfType(Of ToolStripTextBox)().Single()
+        Dim searchBox As ToolStripTextBox = AppState.MainForm.MainMenuStrip.Items.OfType(Of ToolStripTextBox)().Single()
         ClickMenu("Windows", "Tasks")
         Assert.Equal(9, FindForm(Of TaskListForm)().ListGrid.Rows.Count)
         ClickMenu("Windows", "Resources")

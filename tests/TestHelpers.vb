@@ -13,17 +13,17 @@ Friend Module TestHelpers
         CloseAll()
         Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(folder)
-        AppState.LogPath = folder
+        AppState.SettingsPath = folder
         AppState.ImportPath = folder
         AppState.ExportPath = folder
         AppState.Database.Reset()
         AppState.Config = New clsCONFIG()
-        AppState.Session = New AboutForm()
-        AppState.Session.Show()
-        AppState.Alerts = New Notifier()
-        AppState.Alerts.Show()
+        AppState.SplashForm = New AboutForm()
+        AppState.SplashForm.Show()
+        AppState.MainForm = New Notifier()
+        AppState.MainForm.Show()
         Application.DoEvents()
-        Return AppState.Alerts
+        Return AppState.MainForm
     End Function
 
     Public Sub CloseAll()
@@ -35,7 +35,7 @@ Friend Module TestHelpers
 
     ''' <summary>Clicks the main window's menu item at the end of the path of captions.</summary>
     Public Sub ClickMenu(ParamArray path() As String)
-        Dim items As ToolStripItemCollection = AppState.Alerts.MainMenuStrip.Items
+        Dim items As ToolStripItemCollection = AppState.MainForm.MainMenuStrip.Items
         Dim item As ToolStripMenuItem = Nothing
         For Each caption As String In path
             item = items.OfType(Of ToolStripMenuItem)().First(Function(i) i.Text = caption)

@@ -27,7 +27,7 @@ Public Class WindowTests
 
     <Fact>
     Public Sub A_chosen_logo_is_scaled_written_to_the_settings_file_and_read_at_start_and_a_broken_one_refused()
-        Dim picture As String = IO.Path.Combine(AppState.LogPath, "wide.png")
+        Dim picture As String = IO.Path.Combine(AppState.SettingsPath, "wide.png")
         Using wide As New Bitmap(600, 300)
             wide.Save(picture, Imaging.ImageFormat.Png)
         End Using
@@ -37,10 +37,10 @@ Public Class WindowTests
         ChooseFile(picture, "Open", Sub() Raise(logoWindow.LogoPictureBox, "OnClick", EventArgs.Empty))
         Assert.Equal(New Size(150, 75), logoWindow.LogoPictureBox.Image.Size)
         logoWindow.OkButton.PerformClick()
-        Assert.True(IO.File.Exists(AppState.LogPath & GANTT3.NORREMEX.My.Resources.r_055))
+        Assert.True(IO.File.Exists(AppState.SettingsPath & GANTT3.NORREMEX.My.Resources.r_055))
 
         ' A file that is no image is refused with a message and leaves the box empty.
-        Dim broken As String = IO.Path.Combine(AppState.LogPath, "broken.png")
+        Dim broken As String = IO.Path.Combine(AppState.SettingsPath, "broken.png")
         IO.File.WriteAllText(broken, "not an image")
         ClickMenu("Windows", "Logo")
         logoWindow = FindForm(Of LogoSettingsForm)()
@@ -59,7 +59,7 @@ Public Class WindowTests
     Public Sub About_shows_the_version_and_the_licence_text()
         ClickMenu("Windows", "About")
         Dim about As AboutForm2 = FindForm(Of AboutForm2)()
-        Assert.Same(AppState.Alerts, about.MdiParent)
+        Assert.Same(AppState.MainForm, about.MdiParent)
         Assert.Equal("v. ", about.VersionLabel.Text)
         Assert.Equal(String.Empty, about.EulaTextBox.Text.Trim())
     End Sub
@@ -75,7 +75,7 @@ Public Class WindowTests
         Assert.Single(Application.OpenForms.OfType(Of ViewForm09)())
         Assert.Single(Application.OpenForms.OfType(Of ViewForm12)())
         Assert.Single(Application.OpenForms.OfType(Of DetailForm)())
-        Assert.Equal(5, AppState.Alerts.MdiChildren.Length)
+        Assert.Equal(5, AppState.MainForm.MdiChildren.Length)
     End Sub
 
 End Class

@@ -40,7 +40,7 @@ Namespace My.Resources
             End Get
         End Property
 
-        '''<summary>The settings file's name, appended to AppState.LogPath.</summary>
+        '''<summary>The settings file's name, appended to AppState.SettingsPath.</summary>
         Friend ReadOnly Property r_055() As String
             Get
                 Return ResourceManager.GetString("r_055", resourceCulture)
