@@ -71,7 +71,7 @@ Partial Class AboutForm
         '
         'PictureBox1
         '
-        Me.PictureBox1.Image = Resources2.GetBitmap5()
+        Me.PictureBox1.Image = Resources2.GetTaskAdd()
         Me.PictureBox1.Location = New System.Drawing.Point(11, 11)
         Me.PictureBox1.Name = "PictureBox1"
         Me.PictureBox1.Size = New System.Drawing.Size(350, 75)

@@ -7,7 +7,7 @@ Friend NotInheritable Class AboutForm
     End Sub
 
     Private Sub AboutForm_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Me.Icon = Resources2.GetIcon2()
+        Me.Icon = Resources2.GetIcon1()
 
 
         Me.Text = GanttHelpers.BuildAboutText() & " Version No. "
@@ -27,7 +27,7 @@ Friend NotInheritable Class AboutForm
         Me.MinimizeBox = False
         Me.ControlBox = False
         Me.DoubleBuffered = True
-        Me.Icon = Resources2.GetIcon2()
+        Me.Icon = Resources2.GetIcon1()
 
         Application.DoEvents()
         ' These override the designer's label text, so change the wording here.

@@ -35,7 +35,7 @@ Partial Class AboutForm2
         '
         'LogoPictureBox
         '
-        Me.LogoPictureBox.Image = Resources2.GetBitmap3()
+        Me.LogoPictureBox.Image = Resources2.GetIcon48X()
         Me.LogoPictureBox.Location = New System.Drawing.Point(12, 12)
         Me.LogoPictureBox.Name = "pbLOGO"
         Me.LogoPictureBox.Size = New System.Drawing.Size(300, 65)

@@ -4,7 +4,7 @@ Friend Class AboutForm2
                                ByVal e As System.EventArgs) Handles Me.Load
 
         ' Carica le immagini..
-        Me.Icon = Resources2.GetIcon2()
+        Me.Icon = Resources2.GetIcon1()
 
         ' The window title is the shared about text followed by " Info".
         Me.Text = GanttHelpers.BuildAboutText() & " Info"
@@ -16,7 +16,7 @@ Friend Class AboutForm2
         Me.VersionLabel.Text = "v. "
 
         ' Set EULA text..
-        Me.EulaTextBox.Rtf = Resources2.GetString2()
+        Me.EulaTextBox.Rtf = Resources2.GetGanttForNetDescription()
         ' Shows the licence text at three quarters of its size so more of it fits the 300 by 204
         ' box.
         Me.EulaTextBox.ZoomFactor = 0.75

@@ -103,7 +103,7 @@ Friend Class DashboardForm
 
     Private Sub fmDASHBOARD_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
-        Me.Icon = Resources2.GetIcon2()
+        Me.Icon = Resources2.GetIcon1()
 
         Me.Text = AppState.Database.Name & " - DASHBOARD"
 

@@ -17,7 +17,7 @@ Friend Class GanttForm
 
 #Region "FORMS EVENTS"
     Private Sub GanttForm_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Me.Icon = Resources2.GetIcon2()
+        Me.Icon = Resources2.GetIcon1()
         Me.Text = GanttHelpers.BuildAboutText() & ResourceStrings.GetText(576356497)
         Me.BackColor = AppState.BackgroundColor
         ' Processes pending window messages before the reload, so queued event handlers can run

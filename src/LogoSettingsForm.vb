@@ -5,7 +5,7 @@ Class LogoSettingsForm
         '
         ' PURPOSE: Initialize settings
         '
-        Me.Icon = Resources2.GetIcon2()
+        Me.Icon = Resources2.GetIcon1()
         Me.Text = GanttHelpers.BuildAboutText() & My.Resources.r_008
         Me.BackColor = AppState.BackgroundColor
 

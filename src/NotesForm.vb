@@ -1,6 +1,6 @@
 Friend Class NotesForm
     Private Sub FRMSHOWNOTE_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Me.Icon = Resources2.GetIcon2()
+        Me.Icon = Resources2.GetIcon1()
         Me.Text = GanttHelpers.BuildAboutText() & " - NOTES USER"
 
         Me.BackColor = AppState.BackgroundColor

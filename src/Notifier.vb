@@ -64,7 +64,7 @@ Friend NotInheritable Class Notifier
     End Sub
 
     Private Sub Notifier_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Me.Icon = Resources2.GetIcon2()
+        Me.Icon = Resources2.GetIcon1()
         Dim settingsFile As String = AppState.SettingsPath & My.Resources.r_055
         If IO.File.Exists(settingsFile) Then GanttHelpers.LoadConfig(settingsFile, AppState.Config)
         GanttHelpers.LoadRecentFileList()

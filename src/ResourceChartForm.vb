@@ -14,7 +14,7 @@ Friend NotInheritable Class ResourceChartForm
     End Sub
     ' FORM ===================================================================================================================
     Private Sub frmGRAPH_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Icon = Resources2.GetIcon2()
+        Me.Icon = Resources2.GetIcon1()
         Me.Text = GanttHelpers.BuildAboutText() & " - " & "Resources"
         Me.BackColor = AppState.BackgroundColor
         Application.DoEvents()

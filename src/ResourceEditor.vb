@@ -96,7 +96,7 @@ Public Class ResourceEditor
 
     Private Sub LOADER(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         'Configuramos los elementos
-        Me.Icon = Resources2.GetIcon2()
+        Me.Icon = Resources2.GetIcon1()
         Me.Text = GanttHelpers.BuildAboutText() & " :: RESOURCES"
         Me.BackColor = AppState.BackgroundColor
         Application.DoEvents()

@@ -39,7 +39,7 @@ Friend Module Resources2
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmap1() As System.Drawing.Bitmap
+    Friend Function GetGantt() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject("Gantt", resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
@@ -47,14 +47,14 @@ Friend Module Resources2
     '''<summary>
     '''  Looks up a localized string.
     '''</summary>
-    Friend Function GetString2() As String
+    Friend Function GetGanttForNetDescription() As String
         Return GetResourceManager().GetString("GanttForNetDescription", resourceCulture)
     End Function
 
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Icon.
     '''</summary>
-    Friend Function GetIcon1() As System.Drawing.Icon
+    Friend Function GetGanttIcon() As System.Drawing.Icon
         Dim obj As Object = GetResourceManager().GetObject("GanttIcon", resourceCulture)
         Return CType(obj, System.Drawing.Icon)
     End Function
@@ -62,7 +62,7 @@ Friend Module Resources2
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Icon.
     '''</summary>
-    Friend Function GetIcon2() As System.Drawing.Icon
+    Friend Function GetIcon1() As System.Drawing.Icon
         Dim obj As Object = GetResourceManager().GetObject("Icon1", resourceCulture)
         Return CType(obj, System.Drawing.Icon)
     End Function
@@ -70,7 +70,7 @@ Friend Module Resources2
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmap2() As System.Drawing.Bitmap
+    Friend Function GetIcon48W() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject("Icon48W", resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
@@ -78,7 +78,7 @@ Friend Module Resources2
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmap3() As System.Drawing.Bitmap
+    Friend Function GetIcon48X() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject("Icon48X", resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
@@ -86,7 +86,7 @@ Friend Module Resources2
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmap4() As System.Drawing.Bitmap
+    Friend Function GetIcon48Z() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject("Icon48Z", resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
@@ -94,7 +94,7 @@ Friend Module Resources2
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmap5() As System.Drawing.Bitmap
+    Friend Function GetTaskAdd() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject("task_add", resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
@@ -102,7 +102,7 @@ Friend Module Resources2
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmap6() As System.Drawing.Bitmap
+    Friend Function GetTaskAddMilestone() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject("task_add_milestone", resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
@@ -110,7 +110,7 @@ Friend Module Resources2
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmap7() As System.Drawing.Bitmap
+    Friend Function GetTaskDelete() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject("task_delete", resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
@@ -118,7 +118,7 @@ Friend Module Resources2
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmap8() As System.Drawing.Bitmap
+    Friend Function GetTaskMoveDown() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject("task_move_down", resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
@@ -126,7 +126,7 @@ Friend Module Resources2
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmap9() As System.Drawing.Bitmap
+    Friend Function GetTaskMoveDownHier() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject("task_move_down_hier", resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function

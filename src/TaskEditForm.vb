@@ -94,7 +94,7 @@ Friend Class TaskEditForm
     End Sub
     Private Sub p_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
-        Me.Icon = Resources2.GetIcon2
+        Me.Icon = Resources2.GetIcon1
         'Back color of form
         Me.Text = GanttHelpers.BuildAboutText & " - New Task"
         Me.BackColor = AppState.BackgroundColor

@@ -38,7 +38,7 @@ Friend Class TaskListForm
 
     Private Sub TaskListForm_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         'set the icon 
-        Me.Icon = Resources2.GetIcon2()
+        Me.Icon = Resources2.GetIcon1()
 
         ' Task, resource and search modes replace this title in SetWindowSide. It stays only when
         ' the window type is empty.

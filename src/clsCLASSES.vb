@@ -352,7 +352,7 @@ Public NotInheritable Class clsCLASSES
             Me.UnitCost = 0
             Me.TotalCost = 0
             Me.TotalDuration = 0
-            Me.Picture = Resources2.GetBitmap1()
+            Me.Picture = Resources2.GetGantt()
             Me.Note = String.Empty
         End Sub
         Public Sub New(ByVal NM As String)
