@@ -60,7 +60,7 @@ Friend Class GanttForm
     Private Sub PaintActions()
 
     End Sub
-    Private Sub Paint()
+    Private Sub Paint_GANTT()
 
 
         GanttChart.AntiAliasing = DataVisualization.Charting.AntiAliasingStyles.All
@@ -215,13 +215,13 @@ Friend Class GanttForm
     End Sub
 
     ''' <summary>
-    ''' Paint clears both series before the tasks are added again, so repeated reloads never
+    ''' Paint_GANTT clears both series before the tasks are added again, so repeated reloads never
     ''' duplicate bars. Sketched annotations are not cleared and survive the redraw.
     ''' </summary>
     Private Sub Reload()
 
         'DEFINO COLORES Y EXTRAS DEL GANTT.
-        Paint()
+        Paint_GANTT()
 
         'DIBUJO GANTT CON TAREAS
         Reload_GANTT()
@@ -276,7 +276,7 @@ Friend Class GanttForm
             DtpPOINT.BackSecondaryColor = Color.White
             DtpPOINT.BackHatchStyle = DataVisualization.Charting.ChartHatchStyle.Percent25
             DtpPOINT.BorderWidth = 2
-            ' Opens or brings forward the detail form for the clicked task's ID.
+            ' Opens or brings forward the task editor for the clicked task's ID.
             Call GanttHelpers.OpenOrActivateForm(ResourceStrings.GetText(576356377), True, True, DtpPOINT.Tag.ToString)
             strCLICKED_ID = DtpPOINT.Tag.ToString
         Else
@@ -286,7 +286,7 @@ Friend Class GanttForm
         End If
     End Sub
 
-    Private Sub HOVER_TASK(sender As Object, e As MouseEventArgs) Handles GanttChart.MouseDoubleClick
+    Private Sub MARK_TASK_ON_DOUBLECLICK(sender As Object, e As MouseEventArgs) Handles GanttChart.MouseDoubleClick
         Dim DtpPOINT As DataVisualization.Charting.DataPoint
         Dim htResult As System.Windows.Forms.DataVisualization.Charting.HitTestResult = GanttChart.HitTest(e.X, e.Y)
         'CAMBIO EL COLOR DE TODAS LAS BARRAS. 

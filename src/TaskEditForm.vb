@@ -2,7 +2,7 @@ Imports GANTT3.NORREMEX.clsCLASSES
 
 Friend Class TaskEditForm
     Dim ID As String
-    Dim TODO As String
+    Dim MODE As String
     Dim Current_Task As clsTASK = Nothing
     Private Sub bt_CLOSE(sender As Object, e As EventArgs) Handles CloseButton.Click
         Me.Close()
@@ -119,7 +119,7 @@ Friend Class TaskEditForm
 
             If b = True Then
                 DeleteButton.Visible = True
-                TODO = "EDIT"
+                MODE = "EDIT"
                 LOAD_CURRENT_TASK()
 
             End If
@@ -129,7 +129,7 @@ Friend Class TaskEditForm
             Me.Text = GanttHelpers.BuildAboutText & " - New Task"
             TitleLabel.Text = "NEW TASK"
             DeleteButton.Visible = False
-            TODO = "NEW"
+            MODE = "NEW"
             LOAD_RESOURCE()
         End If
         System.Windows.Forms.Application.DoEvents()
@@ -184,9 +184,9 @@ Friend Class TaskEditForm
         Dim idx As Integer = 0
         Dim ord As Integer = 0
         SAVE_TASK()
-        If TODO = "NEW" Then
+        If MODE = "NEW" Then
             AppState.Database.Tasks.Add(Current_Task)
-        ElseIf TODO = "EDIT" Then
+        ElseIf MODE = "EDIT" Then
             idx = 0
             For Each c As clsTASK In AppState.Database.Tasks
                 If c.ID = ID Then
