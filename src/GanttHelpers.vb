@@ -100,7 +100,7 @@ Friend Module GanttHelpers
 #End Region
 
 #Region "MULTIMONITOR"
-    Public Function GetStatusCaption(ByVal MONITOR_NAME As String) As String
+    Public Function GetMonitorOrderSetting(ByVal MONITOR_NAME As String) As String
         Dim MONITORORDER As String = String.Empty
 
         ' Maps a setting name to the name of its monitor-order setting. Unknown names return an
@@ -219,27 +219,27 @@ Friend Module GanttHelpers
 
 #Region "UTILITY FORMS"
     ''' <summary>Sposta la maschera su un monitor secondario</summary>
-    ''' <param name="moniturId">Id del monitor secondario su cui spostare la maschera</param>
-    ''' <param name="FormName">Maschera da spostare (senza nome dello schermo)</param>
-    Public Sub MoveFormToScreen(ByVal moniturId As Integer, ByRef FormName As Form)
-        ' moniturId is one-based, so 1 is the first screen in AllScreens. It must not exceed the
+    ''' <param name="monitorId">Id del monitor secondario su cui spostare la maschera</param>
+    ''' <param name="FormToMove">Maschera da spostare (senza nome dello schermo)</param>
+    Public Sub MoveFormToScreen(ByVal monitorId As Integer, ByRef FormToMove As Form)
+        ' monitorId is one-based, so 1 is the first screen in AllScreens. It must not exceed the
         ' screen count.
-        Dim monitor = System.Windows.Forms.Screen.AllScreens(moniturId - 1)
+        Dim monitor = System.Windows.Forms.Screen.AllScreens(monitorId - 1)
 
 
         ' The form must be Normal while Location and Size are set. Maximizing afterwards fills the
         ' chosen screen's working area.
-        FormName.WindowState = FormWindowState.Normal
-        FormName.Hide()
-        FormName.StartPosition = FormStartPosition.Manual
-        FormName.Location = monitor.WorkingArea.Location
-        FormName.Size = New System.Drawing.Size(monitor.WorkingArea.Width, monitor.WorkingArea.Height)
-        FormName.Invalidate()
-        FormName.Show()
+        FormToMove.WindowState = FormWindowState.Normal
+        FormToMove.Hide()
+        FormToMove.StartPosition = FormStartPosition.Manual
+        FormToMove.Location = monitor.WorkingArea.Location
+        FormToMove.Size = New System.Drawing.Size(monitor.WorkingArea.Width, monitor.WorkingArea.Height)
+        FormToMove.Invalidate()
+        FormToMove.Show()
 
-        FormName.WindowState = FormWindowState.Maximized
+        FormToMove.WindowState = FormWindowState.Maximized
 
-        FormName.Select()
+        FormToMove.Select()
 
     End Sub
 
@@ -262,16 +262,16 @@ Friend Module GanttHelpers
         Dim SERIALIZER = New XmlSerializer(GetType(GANTT3.NORREMEX.clsCLASSES.clsCONFIG))
         ' FileMode.Create empties an existing file before serialization starts.
         Dim FS = New System.IO.FileStream(FILENAME, System.IO.FileMode.Create, System.IO.FileAccess.Write, IO.FileShare.None)
-        Dim ERR As Boolean = False
+        Dim SUCCESS As Boolean = False
         Try
             SERIALIZER.Serialize(FS, CONFIG)
-            ERR = True
+            SUCCESS = True
         Catch EX As Exception
-            ERR = False
+            SUCCESS = False
         Finally
             FS.Close()
         End Try
-        Return ERR
+        Return SUCCESS
     End Function
     ''' <summary>LEGGE IL FILE DI CONFIGURAZIONE DA FORMATO XML REAPPRESENTANDOLO IN UN CLSCONFIG</summary>
     Public Function LoadConfig(ByVal FILENAME As String, ByRef CONFIG As GANTT3.NORREMEX.clsCLASSES.clsCONFIG) As Boolean
@@ -279,7 +279,7 @@ Friend Module GanttHelpers
         ' The stream is opened before the Try, so a missing or locked file throws to the caller
         ' instead of returning False.
         Dim FS = New System.IO.FileStream(FILENAME, System.IO.FileMode.Open, System.IO.FileAccess.Read, IO.FileShare.None)
-        Dim ERR As Boolean = False
+        Dim SUCCESS As Boolean = False
         Try
             Dim SETTINGS As New System.Xml.XmlReaderSettings()
             ' DTDs are refused and no resolver is set, so the document cannot pull in external
@@ -291,14 +291,13 @@ Friend Module GanttHelpers
                 ' object is left as it was.
                 CONFIG = SERIALIZER.Deserialize(READER)
             End Using
-            ' True means success, despite the variable's name.
-            ERR = True
+            SUCCESS = True
         Catch EX As Exception
-            ERR = False
+            SUCCESS = False
         Finally
             FS.Close()
         End Try
-        Return ERR
+        Return SUCCESS
     End Function
 
     ''' <summary>SCRIVE IL FILE CONFIGURAZIONE IN FORMATO XML</summary>
@@ -306,23 +305,23 @@ Friend Module GanttHelpers
         Dim SERIALIZER = New XmlSerializer(GetType(GANTT3.NORREMEX.clsCLASSES.clsDATABASE))
         ' FileMode.Create empties an existing file before serialization starts.
         Dim FS = New System.IO.FileStream(FILENAME, System.IO.FileMode.Create, System.IO.FileAccess.Write, IO.FileShare.None)
-        Dim ERR As Boolean = False
+        Dim SUCCESS As Boolean = False
         Try
             SERIALIZER.Serialize(FS, DB)
-            ERR = True
+            SUCCESS = True
         Catch EX As Exception
-            ERR = False
+            SUCCESS = False
         Finally
             FS.Close()
         End Try
-        Return ERR
+        Return SUCCESS
     End Function
     ''' <summary>LEGGE IL FILE DI CONFIGURAZIONE DA FORMATO XML REAPPRESENTADOLO IN UN CLSDATABASE</summary>
     Public Function LoadDatabase(ByVal FILENAME As String, ByRef DB As GANTT3.NORREMEX.clsCLASSES.clsDATABASE) As Boolean
         Dim SERIALIZER = New XmlSerializer(GetType(GANTT3.NORREMEX.clsCLASSES.clsDATABASE))
         ' As in LoadConfig, an open failure escapes to the caller rather than returning False.
         Dim FS = New System.IO.FileStream(FILENAME, System.IO.FileMode.Open, System.IO.FileAccess.Read, IO.FileShare.None)
-        Dim ERR As Boolean = False
+        Dim SUCCESS As Boolean = False
         Try
             Dim SETTINGS As New System.Xml.XmlReaderSettings()
             SETTINGS.DtdProcessing = System.Xml.DtdProcessing.Prohibit
@@ -331,13 +330,13 @@ Friend Module GanttHelpers
                 ' DB is replaced only when deserialization completes.
                 DB = SERIALIZER.Deserialize(READER)
             End Using
-            ERR = True
+            SUCCESS = True
         Catch EX As Exception
-            ERR = False
+            SUCCESS = False
         Finally
             FS.Close()
         End Try
-        Return ERR
+        Return SUCCESS
     End Function
 
 
@@ -347,19 +346,13 @@ Friend Module GanttHelpers
     ''' Restituisce l'equivalente in Base64 di un'immagine
     ''' </summary>
     ''' <param name="pImage">Immagine da convertire</param>
-    ''' <param name="pFromat">Formato dell'immagine</param>
+    ''' <param name="pFormat">Formato dell'immagine</param>
     ''' <returns>Immagine convertita in Base64</returns>
-    Public Function ImageToBase64(ByVal pImage As System.Drawing.Image, ByVal pFromat As System.Drawing.Imaging.ImageFormat) As String
-        Dim B64 As String
-        Dim IMG64 As Byte()
-
+    Public Function ImageToBase64(ByVal pImage As System.Drawing.Image, ByVal pFormat As System.Drawing.Imaging.ImageFormat) As String
         Using MEMORY_STREAM As New IO.MemoryStream()
-            pImage.Save(MEMORY_STREAM, pFromat)
+            pImage.Save(MEMORY_STREAM, pFormat)
 
-            Dim BYTE_ARRAY As Byte() = MEMORY_STREAM.ToArray()
-            IMG64 = BYTE_ARRAY
-            B64 = Convert.ToBase64String(IMG64)
-            Return B64
+            Return Convert.ToBase64String(MEMORY_STREAM.ToArray())
         End Using
 
     End Function
@@ -371,17 +364,13 @@ Friend Module GanttHelpers
     ''' <returns>Immagine</returns>
     Public Function Base64ToImage(ByVal pBase64 As String) As Image
 
-        Dim IMAGE_ As Image
-
         Dim bytes() As Byte = Convert.FromBase64String(pBase64)
         Dim STREAM As New IO.MemoryStream(bytes, 0, bytes.Length)
 
         STREAM.Write(bytes, 0, bytes.Length)
         ' GDI+ needs the source stream for the whole life of the returned image, so the stream is
         ' left open here.
-        IMAGE_ = Image.FromStream(STREAM, True)
-
-        Return IMAGE_
+        Return Image.FromStream(STREAM, True)
 
     End Function
 
@@ -424,7 +413,6 @@ Friend Module GanttHelpers
     ''' Aggiorna la coda dei menu recenti (una coda di item fissa in memoria) e la scrive su file
     ''' </summary>
     Public Sub SaveRecentFileList(ByVal ITEM_TO_QUEUE As String)
-        Dim FILELINE As String
         ' Reloading first makes the file content the starting point, so entries saved elsewhere
         ' are kept.
         LoadRecentFileList()
@@ -443,8 +431,7 @@ Friend Module GanttHelpers
 
         With New IO.StreamWriter(AppState.SettingsPath & GLOBAL_DEFS.SYSTEM_SETTING_ITEM_NAME.RECENT_MENU_FILE_NAME)
             For Each RECENT As String In AppState.RecentFiles
-                FILELINE = RECENT
-                .WriteLine(FILELINE)
+                .WriteLine(RECENT)
             Next
             .Flush()
             .Close()
@@ -486,14 +473,10 @@ Friend Module GanttHelpers
     Public Function StartOfDay(ByVal DATETIME As Date) As Date
         ' This gives one second past midnight, not midnight itself, so a value built here sorts
         ' after a bare date of the same day.
-        Dim ADATETIME As New Date(DATETIME.Year, DATETIME.Month, DATETIME.Day, 0, 0, 1)
-
-        Return ADATETIME
+        Return New Date(DATETIME.Year, DATETIME.Month, DATETIME.Day, 0, 0, 1)
     End Function
     Public Function EndOfDay(ByVal DATETIME As Date) As Date
-        Dim ADATETIME As New Date(DATETIME.Year, DATETIME.Month, DATETIME.Day, 23, 59, 59)
-
-        Return ADATETIME
+        Return New Date(DATETIME.Year, DATETIME.Month, DATETIME.Day, 23, 59, 59)
     End Function
 
     Public Function ProgressToStep(TASK As clsTASK) As Double
@@ -643,7 +626,6 @@ Friend Module GanttHelpers
     ''' </summary>
     ''' <returns>RITORNA IL TASK FUTURO</returns>
     Private Function GET_FUTURE_TASK(ByVal TASKS As List(Of clsTASK), ByVal TASKID As String) As clsTASK
-        Dim TASK As clsTASK = Nothing
         Dim ACTUALINDEX As Integer = 0
         Dim FUTUREINDEX As Integer = 0
         Dim FUTUREID As String = String.Empty
@@ -665,15 +647,13 @@ Friend Module GanttHelpers
         Next
 
 
-        TASK = FindTaskById(TASKS, FUTUREID)
-        Return TASK
+        Return FindTaskById(TASKS, FUTUREID)
     End Function
     ''' <summary>
     ''' TASK PER AREA TEMPORANEA
     ''' </summary>
     ''' <returns>RITORNA IL TASK PASSATO</returns>
     Private Function GET_PAST_TASK(ByVal TASKS As List(Of clsTASK), ByVal TASKID As String) As clsTASK
-        Dim TASK As clsTASK = Nothing
         Dim ACTUALINDEX As Integer = 0
         Dim PASTINDEX As Integer = 0
         Dim PASTID As String = String.Empty
@@ -693,18 +673,17 @@ Friend Module GanttHelpers
             End If
         Next
 
-        TASK = FindTaskById(TASKS, PASTID)
-        Return TASK
+        Return FindTaskById(TASKS, PASTID)
     End Function
     ''' <summary>
     ''' INVERTE LE POSIZIONI DI DUE TASK NELLA GERARCHIA
     ''' </summary>
     Private Sub LET_TASKSWAP(ByRef TASK_1 As clsTASK, ByRef TASK_2 As clsTASK)
-        Dim AVARIABLE As Integer = 0
+        Dim ORDER_1 As Integer = 0
 
-        AVARIABLE = TASK_1.Order
+        ORDER_1 = TASK_1.Order
         TASK_1.Order = TASK_2.Order
-        TASK_2.Order = AVARIABLE
+        TASK_2.Order = ORDER_1
     End Sub
 
     ''' <summary>
@@ -786,18 +765,12 @@ Friend Module GanttHelpers
     Public Function GetProjectDurationDays(ByVal ADHTasks As List(Of clsTASK)) As Integer
         Dim EarliestStart As DateTime
         Dim LaterFinish As DateTime
-        Dim BareLifeSpan As TimeSpan
-        Dim BareDuration As Integer = 0
 
         EarliestStart = GetEarliestStart(ADHTasks)
         LaterFinish = GetLatestFinish(ADHTasks)
 
-        BareLifeSpan = LaterFinish.Subtract(EarliestStart)
         ' Days drops any partial day. A start on the 1st and a finish on the 11th give 10.
-        BareDuration = BareLifeSpan.Days
-
-
-        Return BareDuration
+        Return LaterFinish.Subtract(EarliestStart).Days
 
     End Function
 
