@@ -8,8 +8,7 @@ Friend NotInheritable Class ColorConverter
     ''' </summary>
     ''' <returns>Struct represents a color with RGB-value</returns>
     Public Shared Function HsvComponentsToRgb(ByVal h As Integer, ByVal s As Integer, ByVal v As Integer) As RgbColor
-        Dim hsv As New HsvColor(h, s, v)
-        Return ConvertHsvToRgb(hsv)
+        Return ConvertHsvToRgb(New HsvColor(h, s, v))
     End Function
 
     ''' <summary>
@@ -29,8 +28,7 @@ Friend NotInheritable Class ColorConverter
     ''' <returns>System.Drawing.Color</returns>
     ''' <remarks>RGB from HSV</remarks>
     Public Shared Function HsvComponentsToColor(ByVal h As Integer, ByVal s As Integer, ByVal v As Integer) As Color
-        Dim hsv As New HsvColor(h, s, v)
-        Return HsvToColor(hsv)
+        Return HsvToColor(New HsvColor(h, s, v))
     End Function
 
     ''' <summary>
@@ -43,9 +41,9 @@ Friend NotInheritable Class ColorConverter
 
         ' Hue is stored on a 0 to 255 scale, not in degrees. This maps it to 0 to 360 and wraps
         ' 255 back to 0. Example: hue 128 gives about 180.7 degrees.
-        Dim iH As Decimal = (CDec(hsv.Hue) / CDec(255)) * CDec(360) Mod CDec(360)
-        Dim fS As Decimal = CDec(hsv.Saturation) / CDec(255)
-        Dim fV As Decimal = CDec(hsv.Brightness) / CDec(255)
+        Dim iH As Decimal = (CDec(hsv.Hue) / 255) * 360 Mod 360
+        Dim fS As Decimal = CDec(hsv.Saturation) / 255
+        Dim fV As Decimal = CDec(hsv.Brightness) / 255
 
         ' With no saturation the color is a gray, so hue is ignored and all channels equal the
         ' brightness.
@@ -56,13 +54,13 @@ Friend NotInheritable Class ColorConverter
         Else
             ' Sector 0 to 5, one per 60 degrees. A negative hue gives a negative sector that no
             ' case matches, which leaves the color black.
-            Dim iI As Integer = Convert.ToInt32(Math.Floor(iH / CDec(60)))
-            Dim fF As Decimal = iH / CDec(60) - CDec(iI)
+            Dim iI As Integer = Convert.ToInt32(Math.Floor(iH / 60))
+            Dim fF As Decimal = iH / 60 - iI
             ' fM is the lowest channel. As fF goes from 0 to 1 across the sector, fN falls and fK
             ' rises.
-            Dim fM As Decimal = fV * (CDec(1) - fS)
-            Dim fN As Decimal = fV * (CDec(1) - fS * fF)
-            Dim fK As Decimal = fV * (CDec(1) - fS * (CDec(1) - fF))
+            Dim fM As Decimal = fV * (1 - fS)
+            Dim fN As Decimal = fV * (1 - fS * fF)
+            Dim fK As Decimal = fV * (1 - fS * (1 - fF))
 
             Select Case iI
                 Case 0
@@ -100,9 +98,7 @@ Friend NotInheritable Class ColorConverter
 
         ' Convert.ToInt32 rounds a Decimal half to even. Saturation or brightness above 255 gives
         ' channels above 255, which Color.FromArgb rejects.
-        Dim rgb As New RgbColor(Convert.ToInt32(r * CDec(255)), Convert.ToInt32(g * CDec(255)), Convert.ToInt32(b * CDec(255)))
-
-        Return rgb
+        Return New RgbColor(Convert.ToInt32(r * 255), Convert.ToInt32(g * 255), Convert.ToInt32(b * 255))
     End Function
 
     ''' <summary>
@@ -115,9 +111,9 @@ Friend NotInheritable Class ColorConverter
         Dim s As Decimal
         Dim v As Decimal
 
-        Dim r As Decimal = CDec(rgb.Red) / CDec(255)
-        Dim g As Decimal = CDec(rgb.Green) / CDec(255)
-        Dim b As Decimal = CDec(rgb.Blue) / CDec(255)
+        Dim r As Decimal = CDec(rgb.Red) / 255
+        Dim g As Decimal = CDec(rgb.Green) / 255
+        Dim b As Decimal = CDec(rgb.Blue) / 255
 
         Dim minValue As Decimal = Math.Min(Math.Min(r, g), b)
         Dim maxValue As Decimal = Math.Max(Math.Max(r, g), b)
@@ -127,7 +123,7 @@ Friend NotInheritable Class ColorConverter
         Dim delta As Decimal = maxValue - minValue
 
         ' Black and grays have no defined hue. Setting both to zero also avoids dividing by zero.
-        If maxValue = CDec(0) Or delta = CDec(0) Then
+        If maxValue = 0 Or delta = 0 Then
             s = 0
             h = 0
         Else
@@ -137,25 +133,23 @@ Friend NotInheritable Class ColorConverter
             If r = maxValue Then
                 h = (g - b) / delta
             ElseIf g = maxValue Then
-                h = CDec(2) + (b - r) / delta
+                h = 2 + (b - r) / delta
             Else
-                h = CDec(4) + (r - g) / delta
+                h = 4 + (r - g) / delta
             End If
         End If
 
-        h = h * CDec(60)
+        h = h * 60
 
         ' A color whose largest channel is red and with more blue than green comes out negative,
         ' so it is wrapped into 0 to 360.
         If h < 0 Then
-            h += CDec(360)
+            h += 360
         End If
 
         ' Rescaled to the same 0 to 255 hue scale that ConvertHsvToRgb reads. Example: pure green
         ' (0, 255, 0) gives 120 degrees, stored as 85.
-        Dim hsv As New HsvColor(Convert.ToInt32((h / CDec(360)) * CDec(255)), Convert.ToInt32(s * CDec(255)), Convert.ToInt32(v * CDec(255)))
-
-        Return hsv
+        Return New HsvColor(Convert.ToInt32((h / 360) * 255), Convert.ToInt32(s * 255), Convert.ToInt32(v * 255))
     End Function
 
     ''' <summary>

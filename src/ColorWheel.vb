@@ -282,8 +282,7 @@ Partial Friend NotInheritable Class ColorWheel
 	Private Function GetPoint(ByVal degrees As Double, ByVal pointRadius As Double, ByVal center As Point) As Point
 		Dim radians As Double = degrees / DegreesPerRadian
 		' Y is subtracted so that angles increase counterclockwise on screen.
-		Dim result As New Point(CInt(center.X + Math.Floor(pointRadius * Math.Cos(radians))), CInt(center.Y - Math.Floor(pointRadius * Math.Sin(radians))))
-		Return result
+		Return New Point(CInt(center.X + Math.Floor(pointRadius * Math.Cos(radians))), CInt(center.Y - Math.Floor(pointRadius * Math.Sin(radians))))
 	End Function
 
 	Private Sub DrawColorPointer(ByVal pt As Point)

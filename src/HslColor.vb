@@ -60,11 +60,11 @@ Friend NotInheritable Class HslColor
                 magic2 = CInt(l + s - (l * s + 120) / 240)
             End If
             ' magic1 and magic2 sit symmetrically around l.
-            magic1 = CInt(2 * l - magic2)
+            magic1 = 2 * l - magic2
             ' Offsets of 80 are a third of the 240 hue circle.
-            red = CInt((HueToRgb(magic1, magic2, h + 80) * 255 + 120) \ 240)
-            green = CInt((HueToRgb(magic1, magic2, h) * 255 + 120) \ 240)
-            blue = CInt((HueToRgb(magic1, magic2, h - 80) * 255 + 120) \ 240)
+            red = (HueToRgb(magic1, magic2, h + 80) * 255 + 120) \ 240
+            green = (HueToRgb(magic1, magic2, h) * 255 + 120) \ 240
+            blue = (HueToRgb(magic1, magic2, h - 80) * 255 + 120) \ 240
         End If
 
         Return Color.FromArgb(red, green, blue)

@@ -132,15 +132,11 @@ Class LogoSettingsForm
         '
         ' PURPOSE: Change current setting's logo
         '
-        Dim msg As String = String.Empty ' Init
-
         ' Store Logo into setting..
         Call GetPictureBox()
 
-        msg = AppState.SettingsPath & My.Resources.r_055
-
         ' Write the 'settings' file
-        GanttHelpers.SaveConfig(msg, AppState.Config)
+        GanttHelpers.SaveConfig(AppState.SettingsPath & My.Resources.r_055, AppState.Config)
 
         Me.Close()
 

@@ -88,8 +88,7 @@ Friend NotInheritable Class Program
         Catch ex As Exception
         Finally
             message.AppendLine(ResourceStrings.GetString(576366758))
-            Dim sMessage As String = message.ToString()
-            MessageBox.Show(sMessage, ResourceStrings.GetString(576361866), MessageBoxButtons.OK)
+            MessageBox.Show(message.ToString(), ResourceStrings.GetString(576361866), MessageBoxButtons.OK)
         End Try
     End Sub
 
@@ -106,8 +105,7 @@ Friend NotInheritable Class Program
         Catch ex As Exception
         Finally
             message.AppendLine(ResourceStrings.GetString(576366758))
-            Dim sMessage As String = message.ToString()
-            MessageBox.Show(sMessage, ResourceStrings.GetString(576361866), MessageBoxButtons.OK)
+            MessageBox.Show(message.ToString(), ResourceStrings.GetString(576361866), MessageBoxButtons.OK)
         End Try
     End Sub
 
@@ -118,13 +116,9 @@ Friend NotInheritable Class Program
     End Sub
 
     Private Shared Sub OnSessionEnding(ByVal sender As Object, ByVal e As SessionEndingEventArgs)
-        Dim logoffArgs As SessionEndingEventArgs = e
-
-        If logoffArgs.Reason = SessionEndReasons.Logoff Then
+        If e.Reason = SessionEndReasons.Logoff Then
         Else
-            Dim shutdownArgs As SessionEndingEventArgs = e
-
-            If shutdownArgs.Reason = SessionEndReasons.SystemShutdown Then
+            If e.Reason = SessionEndReasons.SystemShutdown Then
             End If
         End If
     End Sub

@@ -52,7 +52,6 @@ Public Class ResourceEditor
 
     Private Sub SAVE_RESUORCE(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkButton.Click
         Dim p As Integer = 0
-        Dim ap As Integer = 0
 
         'Creamos el objeto
         CREATE_RESOURCE()

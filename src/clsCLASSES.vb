@@ -182,7 +182,7 @@ Public NotInheritable Class clsCLASSES
             Me.Duration = 1
             Me.EndDate = Me.StartDate
             Me.EndTime = String.Empty
-            Me.Resource = "Unknown"
+            Me.Resource = GLOBAL_DEFS.STANDARD_DUMMY_RESOURCE_NAME
             Me.AssignedTo = String.Empty
             Me.Group = String.Empty
             Me.Progress = 0
@@ -217,7 +217,7 @@ Public NotInheritable Class clsCLASSES
             Me.IsMilestone = IM
             ' In VB, comparing Nothing with String.Empty gives True, so both a missing and an
             ' empty resource become "Unknown", the same default as the parameterless constructor.
-            Me.Resource = If(RE = String.Empty, "Unknown", RE)
+            Me.Resource = If(RE = String.Empty, GLOBAL_DEFS.STANDARD_DUMMY_RESOURCE_NAME, RE)
         End Sub
 
 #End Region
