@@ -2,7 +2,7 @@ Friend NotInheritable Class AboutForm
     ''' <summary>
     ''' Disposes the form once closed, so this instance cannot be shown again.
     ''' </summary>
-    Private Sub CancelChangedDB(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub AboutForm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose(True)
     End Sub
 

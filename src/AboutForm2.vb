@@ -30,11 +30,11 @@ Friend Class AboutForm2
     ''' <summary>
     ''' Both links open in the default browser through the shell.
     ''' </summary>
-    Private Sub lb_Click(sender As Object, e As EventArgs) Handles CopyrightLabel.Click
+    Private Sub CopyrightLabel_Click(sender As Object, e As EventArgs) Handles CopyrightLabel.Click
         System.Diagnostics.Process.Start("http://www.norremex.com/")
     End Sub
 
-    Private Sub Label1_Click(sender As Object, e As EventArgs) Handles WebsiteLabel.Click
+    Private Sub WebsiteLabel_Click(sender As Object, e As EventArgs) Handles WebsiteLabel.Click
         System.Diagnostics.Process.Start("https://www.gantt.norremex.com/")
     End Sub
 End Class

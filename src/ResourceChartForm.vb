@@ -19,18 +19,18 @@ Friend NotInheritable Class ResourceChartForm
         Me.BackColor = AppState.BackgroundColor
         Application.DoEvents()
         ' EVENT ----------------------------------------------------------------------------------------------------------------
-        AddHandler AppState.Database.PropertyChanged, AddressOf SYS_DoEVENTS
+        AddHandler AppState.Database.PropertyChanged, AddressOf GRAPH_PropertyChanged
         ' OPEN -----------------------------------------------------------------------------------------------------------------
         OPEN_GRAPH()
     End Sub
     ''' <summary>
     ''' Runs on every database PropertyChanged and rebuilds both series from fresh totals.
     ''' </summary>
-    Private Sub SYS_DoEVENTS(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GRAPH_PropertyChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         OPEN_GRAPH()
     End Sub
     Private Sub ResourceChartForm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
-        RemoveHandler AppState.Database.PropertyChanged, AddressOf SYS_DoEVENTS
+        RemoveHandler AppState.Database.PropertyChanged, AddressOf GRAPH_PropertyChanged
         Me.Dispose(True)
     End Sub
     ' OPEN ===================================================================================================================

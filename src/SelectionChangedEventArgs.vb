@@ -1,27 +1,27 @@
 ''' <summary>
-''' Carries an RGB source colour and an HSV target colour, fixed at construction and exposed only
-''' through read-only properties.
+''' Carries the selected colour as RGB and as HSV, fixed at construction and exposed only through
+''' read-only properties.
 ''' </summary>
 Friend Class SelectionChangedEventArgs
     Inherits EventArgs
 
-    Private _sourceItem As ColorConverter.RgbColor
-    Private _targetItem As ColorConverter.HsvColor
+    Private _rgbValue As ColorConverter.RgbColor
+    Private _hsvValue As ColorConverter.HsvColor
 
-    Public Sub New(ByVal sourceItem As ColorConverter.RgbColor, ByVal targetItem As ColorConverter.HsvColor)
-        _sourceItem = sourceItem
-        _targetItem = targetItem
+    Public Sub New(ByVal rgb As ColorConverter.RgbColor, ByVal hsv As ColorConverter.HsvColor)
+        _rgbValue = rgb
+        _hsvValue = hsv
     End Sub
 
-    Public ReadOnly Property SourceItem() As ColorConverter.RgbColor
+    Public ReadOnly Property RgbValue() As ColorConverter.RgbColor
         Get
-            Return _sourceItem
+            Return _rgbValue
         End Get
     End Property
 
-    Public ReadOnly Property TargetItem() As ColorConverter.HsvColor
+    Public ReadOnly Property HsvValue() As ColorConverter.HsvColor
         Get
-            Return _targetItem
+            Return _hsvValue
         End Get
     End Property
 

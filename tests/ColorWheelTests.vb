@@ -24,16 +24,16 @@ Public Class ColorWheelTests
             wheel.UpdateSelection(g, New Point(90, 50))
         End Using
         ' Right of the centre is hue 0; 40 of 50 px out is 80% saturation.
-        Assert.Equal(0, heard.TargetItem.Hue)
-        Assert.Equal(204, heard.TargetItem.Saturation)
+        Assert.Equal(0, heard.HsvValue.Hue)
+        Assert.Equal(204, heard.HsvValue.Saturation)
         Assert.Equal(Color.FromArgb(255, 51, 51), wheel.GetSelectedColor())
 
         Using g As Graphics = Graphics.FromImage(surface)
             ' A drag past the rim keeps full saturation; straight up is a quarter turn.
             wheel.UpdateSelection(g, New Point(50, -30))
         End Using
-        Assert.Equal(64, heard.TargetItem.Hue)
-        Assert.Equal(255, heard.TargetItem.Saturation)
+        Assert.Equal(64, heard.HsvValue.Hue)
+        Assert.Equal(255, heard.HsvValue.Saturation)
     End Sub
 
     <Fact>
@@ -41,17 +41,17 @@ Public Class ColorWheelTests
         Using g As Graphics = Graphics.FromImage(surface)
             wheel.SetRgbValue(g, New ColorConverter.RgbColor(255, 0, 0))
             wheel.UpdateSelection(g, New Point(125, 60))
-            Assert.Equal(102, heard.TargetItem.Brightness)
+            Assert.Equal(102, heard.HsvValue.Brightness)
             Assert.Equal(Color.FromArgb(102, 0, 0), wheel.GetSelectedColor())
             wheel.UpdateSelection(g, New Point(50, 500))
-            Assert.Equal(0, heard.TargetItem.Brightness)
-            Assert.Equal(0, heard.TargetItem.Hue)
+            Assert.Equal(0, heard.HsvValue.Brightness)
+            Assert.Equal(0, heard.HsvValue.Hue)
 
             wheel.ResetDragMode()
             heard = Nothing
             wheel.UpdateSelection(g, New Point(125, -20))
         End Using
-        Assert.Equal(0, heard.TargetItem.Brightness)
+        Assert.Equal(0, heard.HsvValue.Brightness)
         Assert.Equal(Color.Black.ToArgb(), wheel.GetSelectedColor().ToArgb())
     End Sub
 
